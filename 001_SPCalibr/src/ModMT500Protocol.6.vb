@@ -3,8 +3,6 @@ Imports System.Threading
 
 Partial Module ModMT500Protocol
 
-    Public Property port As SerialPort
-
     'Cmd 09 - Calibration Coefficient
 
     Public Sub Read_Segment9_Lamda2(ByVal strAdd As String, ByVal ComPort As SerialPort, ByVal frmName As Form)

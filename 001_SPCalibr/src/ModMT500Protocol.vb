@@ -306,6 +306,8 @@ Module ModMT500Protocol
     ''' </summary>
     Public WithEvents port As New IO.Ports.SerialPort("COM2", 19200, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One)
     Public strRecdValue As String = ""
+    Public STX As String = Chr(2)
+    Public ETX As String = Chr(3)
     Public strSeprate As String = ""
     Public strPart1, strPart2, strPart3 As String
     Public SwithStatus As Boolean = False

@@ -4,7 +4,7 @@ Imports System.Math
 Public Class frmPassword
     Private Sub bttOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bttOk.Click
         If txtPassword.Text = "<password>" Then
-            frmSPCalibration.Show()
+            frmSPCalibr_rev1.Show()
             ' Hidden rather than closed, so this form stays loaded while the calibration window is
             ' open.
             Me.Hide()
