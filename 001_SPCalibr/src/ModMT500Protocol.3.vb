@@ -164,9 +164,9 @@ Partial Module ModMT500Protocol
             End If
 
             If CheckMeterReceivedData(strPart1) = True Then
-                ' strAdd is already two-digit hex here, so PyroAdd1 and PyroAdd2 must be held in
-                ' that same form. A reply from any other address is read but stored nowhere.
-                Select Case strAdd
+                ' strAdd is two-digit hex here and is compared in the decimal form PyroAdd1 and
+                ' PyroAdd2 hold. A reply from any other address is read but stored nowhere.
+                Select Case Format(CInt("&H" & strAdd), "00")
                     Case PyroAdd1
                         strStatusCd = ConvertHexadecimalToDecimal(Mid(strPart1, 10, 4))
                         ' A nonzero status word at position 10 leaves all values from the last
@@ -310,7 +310,7 @@ Partial Module ModMT500Protocol
                 strPart1 = ComPort.ReadLine
             End If
             If CheckMeterReceivedData(strPart1) = True Then
-                Select Case strAdd
+                Select Case Format(CInt("&H" & strAdd), "00")
                     Case PyroAdd1
                         T_Max_Dev1 = ConvertHexadecimalToDecimal(Mid(strPart1, 6, 4)) - 273
                         T_Min_Dev1 = ConvertHexadecimalToDecimal(Mid(strPart1, 10, 4)) - 273

@@ -95,7 +95,7 @@ Partial Module ModMT500Protocol
             If CheckMeterReceivedData(RecData) Then
                 ' strAdd now holds the padded hex form, so PyroAdd1 to PyroAdd4 must be stored in
                 ' that same form to match. With no match nothing is stored, and ErrorCode stays 0.
-                Select Case strAdd
+                Select Case Format(CInt("&H" & strAdd), "00")
                     Case PyroAdd1
                         ' The model number is kept as the raw 10 reply characters, with no hex
                         ' conversion.
@@ -366,7 +366,7 @@ Partial Module ModMT500Protocol
             End If
 
             If CheckMeterReceivedData(RecData) Then
-                Select Case strAdd
+                Select Case Format(CInt("&H" & strAdd), "00")
                     Case PyroAdd1
                         strSeprate1 = ConvertHexadecimalToDecimal(Mid(RecData, 6, 4))
                         ' The decimal text is split into its first two and next two characters.

@@ -56,7 +56,7 @@ Partial Module ModMT500Protocol
                 strPart1 = ComPort.ReadLine()
             End If
             If CheckMeterReceivedData(strPart1) = True Then
-                Select Case strAdd
+                Select Case Format(CInt("&H" & strAdd), "00")
                     Case PyroAdd1
                         ' Six characters from position 6 of the reply are converted to decimal and
                         ' zero-padded to six digits. A result longer than six digits is kept as it

@@ -68,6 +68,7 @@ Public Class frmPyroAddress
         i = "02"
         If Len(cmbComPorts.Text) > 0 Then
             PosScanning = "01"
+            ExcaptionCd = 0
             ' A port left open by an earlier connect is closed, given 200 ms, and then disposed
             ' before it is set up again.
             If port1.IsOpen Then

@@ -37,7 +37,7 @@ Public Class frmSPCalibr_rev1
             Thread.Sleep(100)
             Timer2.Stop()
             Thread.Sleep(200)
-            WriteSegment18_SwitchPyrometerMode(PyroAdd1, "0004", port, Me)
+            WriteSegment18_SwitchPyrometerMode(PyroAdd1, "0004", port1, Me)
             displayErrorMessage_Calibr_SiIngas(ErrorCode)
             DisplayExcaptionMsg()
             Try
@@ -106,6 +106,7 @@ Public Class frmSPCalibr_rev1
             TextBox1.Visible = True
             TextBox1.Focus()
             PosScanning = Val(cmbAddress1.Text)
+            ExcaptionCd = 0
             If port1.IsOpen = True Then
                 port1.Close()
                 Thread.Sleep(200)
@@ -572,7 +573,7 @@ Public Class frmSPCalibr_rev1
             Thread.Sleep(100)
             Timer2.Stop()
             Thread.Sleep(200)
-            WriteSegment18_SwitchPyrometerMode(PyroAdd1, "0004", port, Me)
+            WriteSegment18_SwitchPyrometerMode(PyroAdd1, "0004", port1, Me)
             displayErrorMessage_Calibr_SiIngas(ErrorCode)
             DisplayExcaptionMsg()
             Thread.Sleep(200)
