@@ -321,6 +321,8 @@ Partial Module ModMT500Protocol
     Public totstrvalue As String
     Public strSTX As Integer
     Public strETX As Integer
+    Public Const STX As Integer = 2
+    Public Const ETX As Integer = 3
     Public strACK As Integer
     Public strNAK As Integer
     Public EmissivitySlopeFilePath As String

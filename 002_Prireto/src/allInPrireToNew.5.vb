@@ -1,4 +1,4 @@
-Partial Public Class allInPrireToNew
+Partial Public Class notnotTest
     Inherits System.Windows.Forms.Form
 
 #Region "Write Decay Rate"
@@ -343,6 +343,21 @@ Partial Public Class allInPrireToNew
         ' Runs after every path, whether the write succeeded, failed or was rejected.
         Call readRSBT()
     End Sub
+
+    ''' <summary>
+    ''' Reads the reset-below temperature back from the device (item 2, kelvin) into TxtRSBT, in
+    ''' the selected unit as the restore reads above do.
+    ''' </summary>
+    Public Sub readRSBT()
+        Call Read_Segment_rev1(cmd_ReadSegment_NewPickPicker, "03", 19200, DeviceAdd, sp)
+        If (Not Flag_PortErr_PyrometerErrCode) Then
+            If (cmbUnit.SelectedItem = "°F") Then
+                TxtRSBT.Text = (((Data_Array.Item(2) - 273) * 9 / 5) + 32)
+            Else
+                TxtRSBT.Text = Data_Array.Item(2) - 273
+            End If
+        End If
+    End Sub
 #End Region
 #Region "Write Pick Picker"
     ''' <summary>
@@ -431,15 +446,6 @@ Partial Public Class allInPrireToNew
     Private Sub TxtRSBT_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Flag_Read = False
         Flag_Write_RSBT = True
-    End Sub
-
-    ''' <summary>
-    ''' Sets the same flags as TxtDelay_Time_Validated, so both handlers running leaves the same
-    ''' state.
-    ''' </summary>
-    Private Sub TxtDelay_Time_Validated_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtDelay_Time.Validated
-        Flag_Read = False
-        Flag_Write_DelayTime = True
     End Sub
 
 #End Region

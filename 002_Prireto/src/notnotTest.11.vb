@@ -277,7 +277,7 @@ Partial Public Class notnotTest
 
             ' Day, Month and Year return integers, so day and month are not zero-padded. With day
             ' 5, month 3 and LastCnt 1 the name ends in "_5-3-<year>-1.txt".
-            Filename = filenameWOExt & "_" & Day(Date.Today) & "-" & Month(Date.Today) & "-" & Year(Date.Today) & "-" & LastCnt & ".txt"
+            Filename = filenameWOExt & "_" & Microsoft.VisualBasic.Day(Date.Today) & "-" & Month(Date.Today) & "-" & Year(Date.Today) & "-" & LastCnt & ".txt"
 
             'Create file header
             fs = New System.IO.FileStream(Filename, System.IO.FileMode.Create, System.IO.FileAccess.ReadWrite, System.IO.FileShare.ReadWrite)

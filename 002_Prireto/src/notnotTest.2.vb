@@ -616,7 +616,7 @@ Partial Public Class notnotTest
     Dim FlagEM As Boolean = False
     Dim FlagEL50 As Boolean = False
     Dim obj_statusMsg As setTextCallBack = New setTextCallBack(AddressOf DisplayStatusMsg)
-    Dim obj_CmbDevLst As Cmb_DevLst = New Cmb_DevLst(AddressOf AddItems_into_cmbdevicelist)
+    Dim obj_CmbDevLst As Cmb_DevLst = New Cmb_DevLst(AddressOf AddItemsInToolStripCombo)
     Dim obj_statusbar As TextMsg = New TextMsg(AddressOf DisplayStatusMsg_rev1)
     Dim myLock As New Object()
     Dim mylock1 As New Object()
@@ -630,7 +630,7 @@ Partial Public Class notnotTest
     Dim obj_ShowCalcEmissivity As SetTempTextCallback3 = New SetTempTextCallback3(AddressOf SetCalculatedEmissivity)
     Dim obj_ShowHeadTemp As SetTempTextCallback3 = New SetTempTextCallback3(AddressOf SetDeviceHeadTemp)
     Dim obj_ShowInternalTemp As SetTempTextCallback3 = New SetTempTextCallback3(AddressOf SetDeviceInternalTemp)
-    Dim obj_Show_FBght_SBght As SetTempTextCallback4 = New SetTempTextCallback4(AddressOf jj)
+    Dim obj_Show_FBght_SBght As SetTempTextCallback4 = New SetTempTextCallback4(AddressOf Set_FBght_SBhgt_Temp)
     Dim obj_ToolStripCombo As SetTempTextCallback3 = New SetTempTextCallback3(AddressOf AddItemsInToolStripCombo)
     Public Flag_SaveDataLog As Boolean = False
     Public Flag_Record_FileCreated As Boolean = False

@@ -26,6 +26,58 @@ Partial Public Class notnotTest
 #Region "Graph_Scale_Value"
 
     ''' <summary>
+    ''' Applies to the live chart only. Y follows the data, while the X limits stay where they were
+    ''' last set so the time window does not jump.
+    ''' </summary>
+    Private Sub Set_Graph_Auto_Scale()
+        With myPane.YAxis
+            .Scale.MinAuto = True
+            .Scale.MaxAuto = True
+            .Scale.MajorStepAuto = True
+            .Scale.MinorStepAuto = True
+            .CrossAuto = True
+            .Scale.MagAuto = False
+            .Scale.FormatAuto = True
+        End With
+
+        With myPane.XAxis
+            .Scale.MinAuto = False
+            .Scale.MaxAuto = False
+            .Scale.MajorStepAuto = True
+            .Scale.MinorStepAuto = False
+            .CrossAuto = True
+            .Scale.MagAuto = False
+            .Scale.FormatAuto = True
+
+        End With
+        ' AxisChange recomputes the automatic scale values, and Invalidate then repaints the chart
+        ' with them.
+        zg1.AxisChange()
+        zg1.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' The offline (recorded) chart follows its data on both axes; FitToScale_offlinetrend then
+    ''' pads the Y range.
+    ''' </summary>
+    Private Sub Set_Graph_Auto_Scale_OfflineTrend()
+        With OfflinePane.YAxis
+            .Scale.MinAuto = True
+            .Scale.MaxAuto = True
+            .Scale.MajorStepAuto = True
+            .Scale.MinorStepAuto = True
+        End With
+        With OfflinePane.XAxis
+            .Scale.MinAuto = True
+            .Scale.MaxAuto = True
+            .Scale.MajorStepAuto = True
+            .Scale.MinorStepAuto = True
+        End With
+        zg_recordview.AxisChange()
+        zg_recordview.Invalidate()
+    End Sub
+
+    ''' <summary>
     ''' Gives the live chart an automatic Y minimum under a fixed maximum, keeps its time range
     ''' fixed, then recalculates and repaints.
     ''' </summary>
