@@ -1,0 +1,63 @@
+' A stand-in for the pyrometer: reads request frames (STX ... ETX checksum, then NUL) from the device
+' side of a pseudo-terminal, answers them from a Pyrometer's state and prints each request and reply.
+' Usage: mono PyroSim.exe <device-side-pty-path> <datafile>
+Module Program
+
+    ' Control characters shown by name in the log; others as <hex code>.
+    Private ReadOnly Names As New Dictionary(Of Integer, String) From {{0, "NUL"}, {2, "STX"}, {3, "ETX"}, {6, "ACK"}, {20, "DC4"}, {21, "NAK"}}
+
+    Sub Main(args As String())
+        Dim device As New Pyrometer(args(1))
+        Using line As New FileStream(args(0), FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1)
+            Print("ready: address " & device.Address & " on " & args(0))
+            Dim frame As String = ""
+            Dim buffer(255) As Byte
+            Do
+                Dim count As Integer = line.Read(buffer, 0, buffer.Length)
+                If count = 0 Then Exit Do
+                For i As Integer = 0 To count - 1
+                    ' Anything before STX (such as the NUL that ends the last frame) is dropped.
+                    If frame <> "" OrElse buffer(i) = 2 Then frame &= ChrW(buffer(i))
+                    Dim etx As Integer = frame.IndexOf(ChrW(3))
+                    If etx > 0 AndAlso frame.Length = etx + 3 Then
+                        Print("request: " & Visible(frame))
+                        Dim reply As String = device.Answer(frame)
+                        If reply = "" Then
+                            Print("reply:   none (not address " & device.Address & ")")
+                        Else
+                            Dim bytes(reply.Length - 1) As Byte
+                            For k As Integer = 0 To reply.Length - 1
+                                bytes(k) = CByte(AscW(reply(k)))
+                            Next
+                            line.Write(bytes, 0, bytes.Length)
+                            line.Flush()
+                            Print("reply:   " & Visible(reply))
+                        End If
+                        frame = ""
+                    End If
+                Next
+            Loop
+        End Using
+    End Sub
+
+    Private Sub Print(text As String)
+        Console.WriteLine(text)
+        Console.Out.Flush()
+    End Sub
+
+    ''' <summary>Shows control characters by name, e.g. Chr(2) as &lt;STX&gt;.</summary>
+    Private Function Visible(text As String) As String
+        Dim result As String = ""
+        For Each c As Char In text
+            If Names.ContainsKey(AscW(c)) Then
+                result &= "<" & Names(AscW(c)) & ">"
+            ElseIf AscW(c) < 32 Then
+                result &= "<" & Hex(AscW(c)) & ">"
+            Else
+                result &= c
+            End If
+        Next
+        Return result
+    End Function
+
+End Module
