@@ -13,11 +13,11 @@ Public Class Device
     Public Sub New(dataFile As String, Optional link As String = "/dev/ttyUSB51")
         PortName = link
         ' The repository root is the first folder above the test assembly that holds stubs/.
-        Dim root As String = System.IO.Path.GetDirectoryName(GetType(Device).Assembly.Location)
+        Dim root As String = System.IO.Path.GetDirectoryName(New Uri(GetType(Device).Assembly.CodeBase).LocalPath)
         Do Until System.IO.Directory.Exists(System.IO.Path.Combine(root, "stubs"))
             root = System.IO.Path.GetDirectoryName(root)
         Loop
-        Dim start As New System.Diagnostics.ProcessStartInfo("bash", "stubs/device.sh " & link & " stubs/PyroSim/data/" & dataFile) With {
+        Dim start As New System.Diagnostics.ProcessStartInfo("bash", "stubs/device.sh " & link & " " & If(dataFile.Contains("/"), dataFile, "stubs/PyroSim/data/" & dataFile)) With {
             .WorkingDirectory = root, .UseShellExecute = False, .RedirectStandardOutput = True}
         Script = System.Diagnostics.Process.Start(start)
         AddHandler Script.OutputDataReceived,
