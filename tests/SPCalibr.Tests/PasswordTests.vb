@@ -11,4 +11,13 @@ Public Class PasswordTests
             Assert.True(form.Visible)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub CloseEndsTheProgram()
+        Using form As New SPCalibr.frmPassword
+            form.Show()
+            form.bttClose.PerformClick()
+            Assert.Empty(Application.OpenForms)
+        End Using
+    End Sub
 End Class
