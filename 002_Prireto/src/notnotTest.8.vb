@@ -213,7 +213,7 @@ Partial Public Class notnotTest
         End If
     End Sub
 
-    Private Sub btn_Connect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_Connect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Connect.Click
         With Me
             ' Connect and address stay disabled until the attempt ends. The failure branch below
             ' enables them again.
@@ -226,6 +226,7 @@ Partial Public Class notnotTest
 
         If BW1.IsBusy Then BW1_start = False : BW1.Dispose() Else : BW1_start = False : BW1.Dispose()
 
+        DeviceAdd = cmbAddress.Text
         OpenComPort()
         ' The address text is converted to Integer, so non-numeric text throws here.
         startIndex = cmbAddress.Text
@@ -252,6 +253,7 @@ Partial Public Class notnotTest
         Dim model1 As String
         Try
             If sp.IsOpen Then Close_Comport()
+            sp.PortName = cmbComPort.Text
             Try
                 sp.Open()
                 If sp.IsOpen Then
@@ -266,15 +268,16 @@ Partial Public Class notnotTest
                     ' Replies without the "AST" prefix get CompID and a space in front, so they
                     ' compare in the same form as modelName.
                     If Not (Mid(RemoveNull(Data_Array(0)), 1, 3) = "AST") Then model1 = CompID & " " & RemoveNull(Data_Array(0)) Else : model1 = RemoveNull(Data_Array(0))
-                    ' A model other than the one recorded earlier closes the form instead of
-                    ' continuing.
+                    ' The first connect records the model; a model other than the one recorded
+                    ' earlier closes the form instead of continuing.
+                    If getModelNAme Then modelName = model1 : getModelNAme = False : Show_Model_GroupBox()
                     If modelName <> model1 Then MsgBox("The Device Connecred is Different than Earlier ,the application will be closed.") : Close()
                 End If
             Catch ex As StackOverflowException
                 _StatusbarText.Text = "No Data From Pyrometer. Most likely COM port has been removed, or is unavailable."
             Catch ex As Exception
                 _StatusbarText.Text = "No Data From Pyrometer. Most likely COM port has been removed, or is unavailable."
-                _StatusbarText.Text = ""
+                Close_Comport()
             End Try
             ' DTR and RTS are raised even when the read above failed, because the inner catch
             ' swallows that failure.

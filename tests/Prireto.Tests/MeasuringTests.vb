@@ -1,0 +1,86 @@
+Imports Prireto
+
+' The measuring jobs of Prireto's main form, driven as the program joins them, with the simulator
+' (stubs/PyroSim, Prireto's fixed model) as the device.
+Public Class MeasuringTests
+
+    ' Module1 keeps the program's state for the process' lifetime: each test starts as a new run.
+    Public Sub New()
+        If sp.IsOpen Then sp.Close()
+        ConnectedAddArrayList.Clear()
+        modelName = ""
+        getModelNAme = True
+    End Sub
+
+    ' Pumps the form's messages until done() holds or the time is up.
+    Private Shared Function WaitFor(done As Func(Of Boolean), Optional seconds As Integer = 15) As Boolean
+        Dim limit As Date = Now.AddSeconds(seconds)
+        Do Until done() OrElse Now > limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return done()
+    End Function
+
+    ' Opens the form and connects it to dev at address 1 as a user does.
+    Private Shared Function Connect(dev As Device) As notnotTest
+        Dim form As New notnotTest()
+        form.Show()
+        form.cmbComPort.SelectedItem = dev.PortName
+        form.btn_Connect.PerformClick()
+        Assert.True(WaitFor(Function() form.cmbDeviceList.Items.Count = 1 AndAlso form.txt_srno.Text <> ""))
+        Return form
+    End Function
+
+    Private Shared Sub Close(form As notnotTest)
+        ' The measuring loop runs while the form's BW1_start is set; the program ends it by exiting.
+        GetType(notnotTest).GetField("BW1_start", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, False)
+        WaitFor(Function() Not form.BW1.IsBusy AndAlso Not form.BW.IsBusy)
+        form.Close()
+        If sp.IsOpen Then sp.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Start_FillsListsAndShowsFixedModelPanel()
+        Using dev As New Device("prireto.txt", "/dev/ttyUSB61")
+            Dim form As New notnotTest()
+            form.Show()
+            Assert.Contains(dev.PortName, CType(form.cmbComPort.DataSource, String()))
+            Assert.Equal(255, form.cmbAddress.Items.Count)
+            Assert.Equal("2 mSec", form.cmb_ResponseTime.Items(0))
+            Assert.True(form.groupBoxPrireto.Visible)
+            Assert.False(form.GroupBoxPGM.Visible)
+            Assert.Equal("Temperature/°C", form.zg1.GraphPane.YAxis.Title.Text)
+            Close(form)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Connect_ShowsDeviceAndRecordsModel()
+        Using dev As New Device("prireto.txt", "/dev/ttyUSB62")
+            Dim form As notnotTest = Connect(dev)
+            Assert.Equal("445566", form.txt_srno.Text)
+            Assert.Equal("12.03", form.txt_swver.Text)
+            Assert.Equal("SIM FIX", modelName)
+            Assert.Equal("Hot", form.cmbDeviceList.Text)
+            Assert.True(form.Visible)
+            Close(form)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Connect_NoDeviceAtAddress_ShowsNoDataMessage()
+        Using dev As New Device("prireto.txt", "/dev/ttyUSB63")
+            Dim form As New notnotTest()
+            form.Show()
+            form.cmbComPort.SelectedItem = dev.PortName
+            form.cmbAddress.SelectedItem = 5
+            form.btn_Connect.PerformClick()
+            Assert.StartsWith("No Data From Pyrometer", form._StatusbarText.Text)
+            Assert.True(form.btn_Connect.Enabled)
+            Assert.Equal(0, form.cmbDeviceList.Items.Count)
+            Close(form)
+        End Using
+    End Sub
+
+End Class
