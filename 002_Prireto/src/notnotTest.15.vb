@@ -109,7 +109,7 @@ Partial Public Class notnotTest
     ''' <summary>
     ''' Connect-and-read for the fixed model (BW): a device at DeviceAdd that is not connected yet is
     ''' read (identity, parameters and picker settings), joins the device list and is selected; the
-    ''' panel then shows the selected device and the measuring loop starts.
+    ''' panel then shows the selected device and the measuring loop (BW1PGM for a P-GM) starts.
     ''' </summary>
     Private Sub Main2()
         Dim index As Integer
@@ -127,7 +127,7 @@ Partial Public Class notnotTest
             Read_Device_Data(index)
         End If
         Me.Invoke(New MethodInvoker(AddressOf Fill_Device_Data))
-        Start_BW1()
+        If modelName = "AST P-GM" Or modelName = "AST P-GM +" Then Start_BW1PGM() Else Start_BW1()
     End Sub
 
     ''' <summary>

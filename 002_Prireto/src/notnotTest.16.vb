@@ -36,7 +36,8 @@ Partial Public Class notnotTest
     End Sub
 
     Private Sub BW_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BW.DoWork
-        Main2()
+        ' A P450 / P250 is read by Timer1P450 (BWP450).
+        If Not (modelName = "AST P450" Or modelName = "AST P250") Then Main2()
     End Sub
 #End Region
 
