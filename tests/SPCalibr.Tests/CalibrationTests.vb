@@ -130,6 +130,7 @@ Public Class CalibrationTests
     Public Sub ClosingTheFormSwitchesTheDeviceBack()
         Using boxes As New Dialogs, device As New Device("single.txt"), form = Connect(device, "Others")
             form.Close()
+            Application.DoEvents()
             Assert.True(Sent(device, "01WD1200010004"))
         End Using
     End Sub

@@ -17,6 +17,7 @@ Public Class PasswordTests
         Using form As New SPCalibr.frmPassword
             form.Show()
             form.bttClose.PerformClick()
+            Application.DoEvents()
             Assert.Empty(Application.OpenForms)
         End Using
     End Sub
