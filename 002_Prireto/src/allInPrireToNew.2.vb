@@ -244,25 +244,4 @@ Partial Public Class allInPrireToNew
         End With
 
     End Sub
-    Private Sub Add_ResponseTimePGM()
-
-        ' Unlike Pyrometer_TCL, this list has no "Off" or "Auto" entry and starts at 2 mSec.
-        With Tau_Array_PGM
-            .Add("2 mSec")
-            .Add("6 mSec")
-            .Add("10 mSec")
-            .Add("20 mSec")
-            .Add("60 mSec")
-            .Add("100 mSec")
-            .Add("200 mSec")
-            .Add("600 mSec")
-            .Add("1 Sec.")
-            .Add("2 Sec.")
-            .Add("6 Sec.")
-            .Add("10 Sec.")
-
-        End With
-
-    End Sub
-
 End Class

@@ -6,37 +6,6 @@ Partial Public Class allInPrireToNew
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Applies to the live chart only. Y follows the data, while the X limits stay where they were
-    ''' last set so the time window does not jump.
-    ''' </summary>
-    Private Sub Set_Graph_Auto_Scale()
-        With myPane.YAxis
-            .Scale.MinAuto = True
-            .Scale.MaxAuto = True
-            .Scale.MajorStepAuto = True
-            .Scale.MinorStepAuto = True
-            .CrossAuto = True
-            .Scale.MagAuto = False
-            .Scale.FormatAuto = True
-        End With
-
-        With myPane.XAxis
-            .Scale.MinAuto = False
-            .Scale.MaxAuto = False
-            .Scale.MajorStepAuto = True
-            .Scale.MinorStepAuto = False
-            .CrossAuto = True
-            .Scale.MagAuto = False
-            .Scale.FormatAuto = True
-
-        End With
-        ' AxisChange recomputes the automatic scale values, and Invalidate then repaints the chart
-        ' with them.
-        zg1.AxisChange()
-        zg1.Invalidate()
-    End Sub
-
-    ''' <summary>
     ''' Acts on myPane and redraws zg1. The Y maximum stays at its set value while the minimum is
     ''' recalculated from the data.
     ''' </summary>
