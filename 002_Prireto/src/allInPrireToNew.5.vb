@@ -407,7 +407,7 @@ Partial Public Class notnotTest
     ''' Marks the picker write as pending. The three setting boxes are editable only while On; any
     ''' other selection leaves them as they were.
     ''' </summary>
-    Private Sub CmbPicker3_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CmbPicker3_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPicker3.SelectionChangeCommitted
         Flag_Read = False
         Flag_Write_Picker3 = True
         If (cmbPicker3.SelectedItem = "On") Then
@@ -443,7 +443,7 @@ Partial Public Class notnotTest
         Flag_Write_DelayTime = True
     End Sub
 
-    Private Sub TxtRSBT_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtRSBT_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtRSBT.Validated
         Flag_Read = False
         Flag_Write_RSBT = True
     End Sub

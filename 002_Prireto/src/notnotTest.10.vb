@@ -8,7 +8,7 @@ Imports Microsoft.Office.Interop
 Partial Public Class notnotTest
 	Inherits System.Windows.Forms.Form
 
-	Private Sub txt_PAvgNo_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txt_PAvgNo_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_PAvgNo.Validated
 		If (cmbDeviceList.Items.Count > 0) Then
 			If Not IsNumeric(txt_PAvgNo.Text) Then
 				' Non-numeric input silently reverts to the cached value with no message.
@@ -46,10 +46,10 @@ Partial Public Class notnotTest
 			End If
 		End If
 	End Sub
-	Private Sub txt_PDelayNo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txt_PDelayNo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_PDelayNo.GotFocus
 		txt_PDelayNo.BackColor = System.Drawing.Color.White
 	End Sub
-	Private Sub txt_PDelayNo_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub txt_PDelayNo_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_PDelayNo.Validated
 		If (cmbDeviceList.Items.Count > 0) Then
 			If Not IsNumeric(txt_PDelayNo.Text) Then
 				txt_PDelayNo.Text = PDelayNo_Array.Item(cmbDeviceList.SelectedIndex)
@@ -77,15 +77,15 @@ Partial Public Class notnotTest
 			End If
 		End If
 	End Sub
-	Private Sub txt_TBr_Min_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txt_TBr_Min_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_TBr_Min.GotFocus
 		txt_TBr_Min.BackColor = System.Drawing.Color.White
 	End Sub
-	Private Sub txt_TBr_Min_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txt_TBr_Min_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_TBr_Min.LostFocus
 		' color4 must hold three values from 0 to 255, or FromArgb throws. GotFocus turns the box
 		' white, and LostFocus restores this colour.
 		txt_TBr_Min.BackColor = System.Drawing.Color.FromArgb(color4(0), color4(1), color4(2))
 	End Sub
-	Private Sub txt_TBr_Min_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txt_TBr_Min_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_TBr_Min.Validated
 		If (cmbDeviceList.Items.Count > 0) Then
 			If Not IsNumeric(txt_TBr_Min.Text) Then
 				txt_TBr_Min.Text = TBr_Min_Array.Item(cmbDeviceList.SelectedIndex) 'user typed a letter not a number!
@@ -100,10 +100,10 @@ Partial Public Class notnotTest
 			End If
 		End If
 	End Sub
-	Private Sub txt_sigma_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txt_sigma_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_sigma.GotFocus
 		txt_sigma.BackColor = System.Drawing.Color.White
 	End Sub
-	Private Sub txt_sigma_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txt_sigma_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_sigma.Validated
 		If (cmbDeviceList.Items.Count > 0) Then
 			If Not IsNumeric(txt_sigma.Text) Then
 				txt_sigma.Text = Sigma_Array.Item(cmbDeviceList.SelectedIndex)
@@ -122,10 +122,10 @@ Partial Public Class notnotTest
 			End If
 		End If
 	End Sub
-	Private Sub txt_movavg_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txt_movavg_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_movavg.GotFocus
 		txt_movavg.BackColor = System.Drawing.Color.White
 	End Sub
-	Private Sub txt_movavg_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txt_movavg_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_movavg.Validated
 		If (cmbDeviceList.Items.Count > 0) Then
 			If Not IsNumeric(txt_movavg.Text) Then
 				txt_movavg.Text = MovAvg_Array.Item(cmbDeviceList.SelectedIndex)
@@ -142,10 +142,10 @@ Partial Public Class notnotTest
 			End If
 		End If
 	End Sub
-	Private Sub txt_SwitchOffLevel_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txt_SwitchOffLevel_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SwitchOffLevel.GotFocus
 		txt_SwitchOffLevel.BackColor = System.Drawing.Color.White
 	End Sub
-	Private Sub txt_SwitchOffLevel_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txt_SwitchOffLevel_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SwitchOffLevel.LostFocus
 		txt_SwitchOffLevel.BackColor = System.Drawing.Color.FromArgb(color4(0), color4(1), color4(2))
 		If (cmbDeviceList.Items.Count > 0) Then
 			' This compares on LostFocus instead of Validated, and takes the NumericUpDown Value
@@ -169,7 +169,7 @@ Partial Public Class notnotTest
 	'-----------ResponseTime =4 Seconds
 	'-----------ResponseTime = 5 Seconds
 	'-----------ResponseTime = 10 Seconds
-	Private Sub cmb_ResponseTime_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub cmb_ResponseTime_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_ResponseTime.GotFocus
 		cmb_ResponseTime.BackColor = System.Drawing.Color.White
 	End Sub
 	''' <summary>
@@ -177,7 +177,7 @@ Partial Public Class notnotTest
 	''' loading device values into the combo raises no write. This handler does not check that any
 	''' device is listed.
 	''' </summary>
-	Private Sub cmb_ResponseTime_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub cmb_ResponseTime_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_ResponseTime.SelectionChangeCommitted
 		Flag_Read = False
 		Flag_Write_Response = True
 	End Sub
@@ -459,19 +459,19 @@ Partial Public Class notnotTest
 
 		End With
 	End Function
-	Private Sub cmbSensorType_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub cmbSensorType_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSensorType.GotFocus
 		cmbSensorType.BackColor = System.Drawing.Color.White
 	End Sub
-	Private Sub cmbSensorType_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub cmbSensorType_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSensorType.SelectionChangeCommitted
 		If (cmbDeviceList.Items.Count > 0) Then
 			Flag_Read = False
 			Flag_Write_SensorType = True
 		End If
 	End Sub
-	Private Sub cmb_PickerOnOff_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub cmb_PickerOnOff_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_PickerOnOff.GotFocus
 		cmb_PickerOnOff.BackColor = System.Drawing.Color.White
 	End Sub
-	Private Sub cmb_PickerOnOff_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub cmb_PickerOnOff_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_PickerOnOff.SelectionChangeCommitted
 		If (cmbDeviceList.Items.Count > 0) Then
 			Stop_BW1()
 			' stritem is a String, so the device gets "0" or "1" and Peak_Array stores that text.
@@ -486,10 +486,10 @@ Partial Public Class notnotTest
 			Start_BW1()
 		End If
 	End Sub
-	Private Sub cmb_PickerHolder_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub cmb_PickerHolder_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_PickerHolder.GotFocus
 		cmb_PickerHolder.BackColor = System.Drawing.Color.White
 	End Sub
-	Private Sub cmb_PickerHolder_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub cmb_PickerHolder_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_PickerHolder.SelectionChangeCommitted
 		If (cmbDeviceList.Items.Count > 0) Then
 			Stop_BW1()
 			If cmb_PickerHolder.SelectedIndex = 0 Then stritem = 0 Else stritem = 1
@@ -502,10 +502,10 @@ Partial Public Class notnotTest
 			Start_BW1()
 		End If
 	End Sub
-	Private Sub cmb_PickerTypes_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub cmb_PickerTypes_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_PickerTypes.GotFocus
 		cmb_PickerTypes.BackColor = System.Drawing.Color.White
 	End Sub
-	Private Sub cmb_PickerTypes_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub cmb_PickerTypes_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_PickerTypes.SelectionChangeCommitted
 		If (cmbDeviceList.Items.Count > 0) Then
 			Stop_BW1()
 			' Indices 0 to 2 map straight to picker type codes 0 to 2.
@@ -521,23 +521,23 @@ Partial Public Class notnotTest
 			Start_BW1()
 		End If
 	End Sub
-	Private Sub cmb_analog_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub cmb_analog_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_analog.GotFocus
 		cmb_analog.BackColor = System.Drawing.Color.White
 	End Sub
-	Private Sub cmb_analog_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub cmb_analog_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_analog.SelectionChangeCommitted
 		If (cmbDeviceList.Items.Count > 0) Then
 			Stop_BW1()
 			Flag_Read = False
 			Flag_Write_AnalogRange = True
 		End If
 	End Sub
-	Private Sub txtMin_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txtMin_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMin.GotFocus
 		txtMin.BackColor = System.Drawing.Color.White
 	End Sub
-	Private Sub txtMin_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txtMin_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMin.LostFocus
 		txtMin.BackColor = System.Drawing.Color.FromArgb(color4(0), color4(1), color4(2))
 	End Sub
-	Private Sub txtMin_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txtMin_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMin.Validated
 		' On non-numeric input, focus returns to the box and the axes are left untouched.
 		If Not IsNumeric(txtMin.Text) Then
 			MsgBox("Entered value should be numeric", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
@@ -568,7 +568,7 @@ Partial Public Class notnotTest
 			txtMin.Focus()
 		End If
 	End Sub
-	Private Sub txtMax_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub txtMax_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMax.GotFocus
 		txtMax.BackColor = System.Drawing.Color.White
 	End Sub
 End Class

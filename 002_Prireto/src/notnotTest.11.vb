@@ -3,7 +3,7 @@ Imports ZedGraph
 Partial Public Class notnotTest
     Inherits System.Windows.Forms.Form
 
-    Private Sub txtMax_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtMax_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMax.Validated
         ' A non-numeric maximum keeps focus in the box and leaves both axes unchanged.
         If Not IsNumeric(Me.txtMax.Text) Then
             MsgBox("Entered value should be numeric", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
@@ -38,7 +38,7 @@ Partial Public Class notnotTest
         End If
     End Sub
 
-    Private Sub XpPanel2_GenPara_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub XpPanel2_GenPara_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XpPanel2_GenPara.Click
 
     End Sub
 
@@ -46,11 +46,11 @@ Partial Public Class notnotTest
 
     End Sub
 
-    Private Sub txt_minutes_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_minutes_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_minutes.GotFocus
         txt_minutes.BackColor = Color.White
     End Sub
 
-    Private Sub txt_minutes_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_minutes_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_minutes.LostFocus
 
     End Sub
 
@@ -69,153 +69,153 @@ Partial Public Class notnotTest
 
     End Sub
 
-    Private Sub Label31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label31.Click
 
     End Sub
 
-    Private Sub txtMax_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtMax_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMax.LostFocus
         ' Every LostFocus handler restores the colour from color4. It must hold three values from
         ' 0 to 255 before any control loses focus, or Color.FromArgb throws. GotFocus handlers set
         ' white so the active field stands out.
         txtMax.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub cmbAddress_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbAddress_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAddress.GotFocus
         cmbAddress.BackColor = Color.White
     End Sub
 
-    Private Sub cmbAddress_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbAddress_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAddress.LostFocus
         cmbAddress.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub cmbComPort_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbComPort_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbComPort.GotFocus
         cmbComPort.BackColor = Color.White
     End Sub
 
-    Private Sub cmbComPort_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbComPort_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbComPort.LostFocus
         cmbComPort.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub txt_basicrange_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_basicrange_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_basicrange.GotFocus
         txt_basicrange.BackColor = Color.White
     End Sub
 
-    Private Sub txt_basicrange_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_basicrange_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_basicrange.LostFocus
         txt_basicrange.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub txt_inttemp_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_inttemp_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_inttemp.GotFocus
         txt_inttemp.BackColor = Color.White
     End Sub
 
-    Private Sub txt_inttemp_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_inttemp_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_inttemp.LostFocus
         txt_inttemp.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub TableLayoutPanel5_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub TableLayoutPanel5_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles TableLayoutPanel5.Paint
 
     End Sub
 
-    Private Sub txt_srno_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_srno_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_srno.GotFocus
         txt_srno.BackColor = Color.White
     End Sub
 
-    Private Sub txt_srno_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_srno_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_srno.LostFocus
         txt_srno.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub txt_swver_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_swver_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_swver.GotFocus
         txt_swver.BackColor = Color.White
     End Sub
 
-    Private Sub txt_swver_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_swver_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_swver.LostFocus
         txt_swver.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
 
-    Private Sub txt_modelno_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_modelno_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_modelno.GotFocus
         txt_modelno.BackColor = Color.White
     End Sub
 
-    Private Sub txt_modelno_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_modelno_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_modelno.LostFocus
         txt_modelno.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub txt_CalEmiss_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_CalEmiss_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_CalEmiss.GotFocus
         txt_CalEmiss.BackColor = Color.White
     End Sub
 
-    Private Sub txt_CalEmiss_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_CalEmiss_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_CalEmiss.LostFocus
         txt_CalEmiss.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub txt_sigma_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_sigma_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_sigma.LostFocus
         txt_sigma.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub txt_movavg_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_movavg_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_movavg.LostFocus
         txt_movavg.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub cmb_analog_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmb_analog_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_analog.LostFocus
         cmb_analog.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub cmb_comm_mode_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmb_comm_mode_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_comm_mode.GotFocus
         cmb_comm_mode.BackColor = Color.White
 
     End Sub
 
-    Private Sub cmb_comm_mode_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmb_comm_mode_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_comm_mode.LostFocus
         cmb_comm_mode.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
 
-    Private Sub cmb_PickerOnOff_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmb_PickerOnOff_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_PickerOnOff.SelectedIndexChanged
 
     End Sub
 
-    Private Sub cmb_PickerOnOff_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmb_PickerOnOff_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_PickerOnOff.LostFocus
         cmb_PickerOnOff.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub cmb_PickerHolder_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmb_PickerHolder_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_PickerHolder.LostFocus
         cmb_PickerHolder.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub cmb_PickerTypes_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmb_PickerTypes_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_PickerTypes.LostFocus
         cmb_PickerTypes.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub txt_PTotSamples_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_PTotSamples_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_PTotSamples.LostFocus
         txt_PTotSamples.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub txt_PAvgNo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_PAvgNo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_PAvgNo.LostFocus
         txt_PAvgNo.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub txt_PDelayNo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_PDelayNo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_PDelayNo.LostFocus
         txt_PDelayNo.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub cmb_ResponseTime_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmb_ResponseTime_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_ResponseTime.LostFocus
         cmb_ResponseTime.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub txt_TA_Min_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_TA_Min_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_TA_Min.LostFocus
         txt_TA_Min.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub txt_TA_Max_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_TA_Max_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_TA_Max.LostFocus
         txt_TA_Max.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub cmbSensorType_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbSensorType_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSensorType.LostFocus
         cmbSensorType.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 
-    Private Sub cmbUnit_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbUnit_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbUnit.LostFocus
         cmbUnit.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
 

@@ -103,18 +103,18 @@ Partial Public Class notnotTest
         End If
         Return res
     End Function
-    Private Sub cmb_tCL1_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmb_tCL1_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_tCL1.GotFocus
         cmb_tCL1.BackColor = Color.White
     End Sub
-    Private Sub cmb_tCL1_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmb_tCL1_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_tCL1.LostFocus
         ' color4 must hold three components in the 0-255 range, or FromArgb throws.
         cmb_tCL1.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
-    Private Sub cmb_tCL1_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmb_tCL1_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_tCL1.SelectionChangeCommitted
         Flag_Read = False
         Flag_Write_tCL = True
     End Sub
-    Private Sub cmbAddress_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbAddress_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbAddress.SelectionChangeCommitted
         Dim flag_exist_address As Boolean = True
         ' If the list is empty the flag stays True and the buttons are left unchanged. It ends
         ' False only when no connected address matched.
@@ -176,13 +176,13 @@ Partial Public Class notnotTest
         zg1.AxisChange()
         Me.zg1.Invalidate()
     End Sub
-    Private Sub btn_disconnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_disconnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_disconnect.Click
         btn_Connect.Enabled = True : btn_disconnect.Enabled = False
     End Sub
-    Private Sub cmbComPort_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbComPort_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbComPort.SelectionChangeCommitted
         SaveSoftwareSettings()
     End Sub
-    Private Sub cmbDeviceList_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbDeviceList_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDeviceList.SelectionChangeCommitted
         ' CheckForIllegalCrossThreadCalls is shared, so this switches the check off for every
         ' control in the process, not just this form.
         If ConnectedAddArrayList.Count > 1 Then
@@ -190,7 +190,7 @@ Partial Public Class notnotTest
             Fill_Device_Data()
         End If
     End Sub
-    Private Sub btn_close_recordview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_close_recordview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_close_recordview.Click
         Label95.Visible = False
         TabControl1.SendToBack() : TabControl1.Visible = False : TableLayoutPanel1.BringToFront()
         btn_close_recordview.Visible = False
@@ -199,13 +199,13 @@ Partial Public Class notnotTest
             Set_Graph_Auto_Scale()
         End If
     End Sub
-    Private Sub txt_deviceName_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_deviceName_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_deviceName.GotFocus
         txt_deviceName.BackColor = Color.White
     End Sub
-    Private Sub txt_deviceName_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_deviceName_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_deviceName.LostFocus
         txt_deviceName.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
     End Sub
-    Private Sub txt_deviceName_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txt_deviceName_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_deviceName.Validated
         If cmbDeviceList.Items.Count > 0 Then
             If Len(Trim(txt_deviceName.Text)) > 0 Then
                 Flag_Read = False
@@ -213,7 +213,7 @@ Partial Public Class notnotTest
             End If
         End If
     End Sub
-    Private Sub ExcelWorksheetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExcelWorksheetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExcelWorksheetToolStripMenuItem.Click
         ' If no log has been recorded in this session, the user picks a file instead.
         If Len(Filename) = 0 Then
             Filename = OpenFile()
@@ -227,14 +227,14 @@ Partial Public Class notnotTest
             BW_ExportExcel.RunWorkerAsync()
         End If
     End Sub
-    Private Sub BW_ExportExcel_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BW_ExportExcel_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BW_ExportExcel.Disposed
         BW1_ExportExcel = False
     End Sub
     ''' <summary>
     ''' This runs on a worker thread and touches menu items, which is why the cross-thread check is
     ''' disabled first.
     ''' </summary>
-    Private Sub BW_ExportExcel_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub BW_ExportExcel_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BW_ExportExcel.DoWork
         CheckForIllegalCrossThreadCalls = False
         If BW1_ExportExcel = True Then
             If Len(Filename) > 0 Then

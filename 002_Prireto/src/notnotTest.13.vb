@@ -318,7 +318,7 @@ Partial Public Class notnotTest
 #Region "Spot Size Form"
 
 
-    Private Sub SpotSizeCalculationToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SpotSizeCalculationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SpotSizeCalculationToolStripMenuItem.Click
         If cmbDeviceList.Items.Count > 0 Then
             ' Model_Array is indexed by the combo box position, so both must list devices in the
             ' same order.
@@ -336,7 +336,7 @@ Partial Public Class notnotTest
         End If
     End Sub
 
-    Private Sub btn_close_spotsizepanel_Click(sender As Object, e As EventArgs)
+    Private Sub btn_close_spotsizepanel_Click(sender As Object, e As EventArgs) Handles btn_close_spotsizepanel.Click
         TabControl1.Visible = False
         grp_spotsize.Visible = False
         ' The tabs stay hidden; only the table layout panel is shown again.

@@ -198,7 +198,7 @@ Partial Public Class notnotTest
         End Try
     End Sub
 
-    Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
         flagopenfile = True
         OffLineFile = OpenFile()
         ' A cancelled dialog yields an empty or Nothing path, and Len is 0 for both, so no graph

@@ -297,10 +297,10 @@ Partial Public Class notnotTest
 
     End Sub
 
-    Private Sub BW1_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs)
+    Private Sub BW1_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles BW1.ProgressChanged
 
     End Sub
-    Private Sub BW1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub BW1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BW1.RunWorkerCompleted
         BW1_CloseFormOnComplete = True
         Thread.Sleep(100)
     End Sub
@@ -345,12 +345,12 @@ Partial Public Class notnotTest
         End Try
 
     End Sub
-    Private Sub cmbUnit_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbUnit_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbUnit.GotFocus
 
         cmbUnit.BackColor = Color.White
 
     End Sub
-    Private Sub cmbUnit_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbUnit_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbUnit.SelectionChangeCommitted
         If cmbDeviceList.Items.Count > 0 Then
             If cmbUnit.Text <> Unit_Array(cmbDeviceList.SelectedIndex) Then
 
@@ -363,12 +363,12 @@ Partial Public Class notnotTest
         End If
     End Sub
 
-    Private Sub txt_emiss_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_emiss_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_emiss.GotFocus
         txt_emiss.BackColor = Color.White
 
     End Sub
 
-    Private Sub txt_emiss_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_emiss_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_emiss.LostFocus
         txt_emiss.BackColor = Color.FromArgb(color4(0), color4(1), color4(2))
 
         ' The emissivity write is flagged on every focus loss, whether or not the text changed.
@@ -377,11 +377,11 @@ Partial Public Class notnotTest
 
     End Sub
 
-    Private Sub txt_TA_Min_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_TA_Min_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_TA_Min.GotFocus
         txt_TA_Min.BackColor = Color.White
 
     End Sub
-    Private Sub txt_TA_Min_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_TA_Min_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_TA_Min.Validated
         If cmbDeviceList.Items.Count > 0 Then
             If Not IsNumeric(txt_TA_Min.Text) Then
                 txt_TA_Min.Text = TA_Min_Array(cmbDeviceList.SelectedIndex)
@@ -430,11 +430,11 @@ Partial Public Class notnotTest
         End If
 
     End Sub
-    Private Sub txt_TA_Max_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_TA_Max_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_TA_Max.GotFocus
         txt_TA_Max.BackColor = Color.White
 
     End Sub
-    Private Sub txt_TA_Max_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_TA_Max_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_TA_Max.Validated
         If cmbDeviceList.Items.Count > 0 Then
 
             If Not IsNumeric(txt_TA_Max.Text) Then
@@ -468,11 +468,11 @@ Partial Public Class notnotTest
     End Sub
 
 
-    Private Sub txt_PTotSamples_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_PTotSamples_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_PTotSamples.GotFocus
         txt_PTotSamples.BackColor = Color.White
 
     End Sub
-    Private Sub txt_PTotSamples_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_PTotSamples_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_PTotSamples.Validated
         If cmbDeviceList.Items.Count > 0 Then
             If Not IsNumeric(txt_PTotSamples.Text) Then
                 txt_PTotSamples.Text = PTotSamples_Array(cmbDeviceList.SelectedIndex)
@@ -502,7 +502,7 @@ Partial Public Class notnotTest
 
     End Sub
 
-    Private Sub txt_PAvgNo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_PAvgNo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_PAvgNo.GotFocus
         txt_PAvgNo.BackColor = Color.White
 
     End Sub

@@ -82,5 +82,80 @@ Public Class MeasuringTests
             Close(form)
         End Using
     End Sub
+    ' Raises a control's event as Windows does (OnLostFocus, OnValidated, ...).
+    Private Shared Sub Raise(control As Control, method As String)
+        GetType(Control).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, New Object() {EventArgs.Empty})
+    End Sub
+
+    ' Answers the form's file dialogs with path while it runs.
+    Private Shared Function AnswerFileDialogs(form As notnotTest, path As String) As Timer
+        Dim ticker As New Timer With {.Interval = 50}
+        AddHandler ticker.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    If f.GetType().Name.Contains("FileDialog") Then
+                        form.OpenFileDialog1.FileName = path
+                        form.SaveFileDialog1.FileName = path
+                        f.DialogResult = DialogResult.OK
+                    End If
+                Next
+            End Sub
+        ticker.Start()
+        Return ticker
+    End Function
+
+    <Fact>
+    Public Sub LiveTemperature_ShowsReadingsAndTrend()
+        Using dev As New Device("prireto.txt", "/dev/ttyUSB64")
+            Dim form As notnotTest = Connect(dev)
+            Assert.True(WaitFor(Function() form.lblTemperature.Text = "1000" AndAlso form.txt_inttemp.Text = "35"))
+            Assert.Equal("0.95", form.txt_CalEmiss.Text)
+            Assert.True(WaitFor(Function() form.zg1.GraphPane.CurveList(0).Points.Count > 0))
+            form.txtMax.Text = "1500" : form.txtMin.Text = "500"
+            Raise(form.txtMax, "OnValidated")
+            Assert.Equal(1500, form.zg1.GraphPane.YAxis.Scale.Max)
+            Close(form)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Parameters_EmissivityWrittenAndReadBack()
+        Using dev As New Device("prireto.txt", "/dev/ttyUSB65")
+            Dim form As notnotTest = Connect(dev)
+            form.txt_emiss.Value = 0.8D
+            Raise(form.txt_emiss, "OnLostFocus")
+            Assert.True(WaitFor(Function() form._StatusbarText.Text = "Write Sucessfully"))
+            Assert.Contains(dev.Log, Function(line) line.Contains("01WD04000103" & "20"))
+            Assert.True(WaitFor(Function() form.lblTemperature.Text <> ""))
+            Assert.Equal(0.8D, form.txt_emiss.Value)
+            Close(form)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Parameters_SigmaOutOfRange_ShowsMessageAndKeepsValue()
+        Using dev As New Device("prireto.txt", "/dev/ttyUSB66"), boxes As New Dialogs()
+            Dim form As notnotTest = Connect(dev)
+            form.txt_sigma.Text = "150"
+            Raise(form.txt_sigma, "OnValidated")
+            Assert.Contains("Sigma value should be within 0 to 99", boxes.Texts)
+            Assert.Equal("0", form.txt_sigma.Text)
+            Close(form)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SpotSize_OpensAndCloses()
+        Using dev As New Device("prireto.txt", "/dev/ttyUSB68")
+            Dim form As notnotTest = Connect(dev)
+            form.SpotSizeCalculationToolStripMenuItem.PerformClick()
+            Assert.True(form.grp_spotsize.Visible)
+            form.btn_close_spotsizepanel.PerformClick()
+            Assert.False(form.grp_spotsize.Visible)
+            form.btn_disconnect.PerformClick()
+            Assert.True(form.btn_Connect.Enabled)
+            Close(form)
+        End Using
+    End Sub
 
 End Class
