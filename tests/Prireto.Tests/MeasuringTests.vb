@@ -93,10 +93,17 @@ Public Class MeasuringTests
         AddHandler ticker.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                    If f.GetType().Name.Contains("FileDialog") Then
-                        form.OpenFileDialog1.FileName = path
-                        form.SaveFileDialog1.FileName = path
-                        f.DialogResult = DialogResult.OK
+                    If f.GetType().Name = "DialogForm" Then
+                        ' Types the name into the file name box and presses Open / Save.
+                        Dim controls As New List(Of Control)
+                        Dim pending As New Queue(Of Control)({f})
+                        Do While pending.Count > 0
+                            For Each c As Control In pending.Dequeue().Controls
+                                controls.Add(c) : pending.Enqueue(c)
+                            Next
+                        Loop
+                        controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                        controls.OfType(Of Button).First(Function(b) b.Text.Contains("Open") OrElse b.Text.Contains("Save")).PerformClick()
                     End If
                 Next
             End Sub
@@ -142,6 +149,27 @@ Public Class MeasuringTests
             Assert.Equal("0", form.txt_sigma.Text)
             Close(form)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub Record_LogsReadings()
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "prireto-record")
+        IO.Directory.CreateDirectory(folder)
+        Using dev As New Device("prireto.txt", "/dev/ttyUSB67")
+            Dim form As notnotTest = Connect(dev)
+            form.txtSetTime.Text = "0"
+            Dim log As String
+            Using AnswerFileDialogs(form, IO.Path.Combine(folder, "run.txt"))
+                form.btn_StartRecord.PerformClick()
+                log = IO.Directory.GetFiles(folder, "run_*.txt").Single()
+                Assert.True(WaitFor(Function() IO.File.ReadAllLines(log).Length >= 7))
+                form.btn_stopRecord.PerformClick()
+                Assert.Contains("1000" & ChrW(176) & "C", IO.File.ReadAllLines(log)(5))
+
+            End Using
+            Close(form)
+        End Using
+        IO.Directory.Delete(folder, True)
     End Sub
 
     <Fact>
