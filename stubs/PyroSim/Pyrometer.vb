@@ -11,8 +11,8 @@ Public Class Pyrometer
     Private ReadOnly Items As New Dictionary(Of String, String)
 
     ''' <summary>Reads lines "address N" or "SS II value" (segment and item in hex); # starts a comment.</summary>
-    Public Sub New(dataFile As String)
-        For Each line As String In File.ReadAllLines(dataFile)
+    Public Sub New(lines As IEnumerable(Of String))
+        For Each line As String In lines
             Dim parts As String() = line.Split("#"c)(0).Trim().Split(New Char() {" "c}, 3, StringSplitOptions.RemoveEmptyEntries)
             If parts.Length = 2 AndAlso parts(0) = "address" Then
                 Items("0200") = parts(1)

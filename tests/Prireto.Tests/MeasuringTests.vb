@@ -186,4 +186,21 @@ Public Class MeasuringTests
         End Using
     End Sub
 
+    ' Two devices on one line: each connect adds one, and choosing one in the list shows its values.
+    <Fact>
+    Public Sub DeviceList_ChoosingADeviceShowsItsValues()
+        Using dev As New Device("prireto2.txt", "/dev/ttyUSB69")
+            Dim form As notnotTest = Connect(dev)
+            Assert.True(WaitFor(Function() Not form.BW.IsBusy))
+            form.btn_disconnect.PerformClick()
+            form.cmbAddress.SelectedIndex = 1
+            form.btn_Connect.PerformClick()
+            Assert.True(WaitFor(Function() form.cmbDeviceList.Items.Count = 2 AndAlso form.txt_srno.Text = "778899"))
+            form.cmbDeviceList.SelectedIndex = 0
+            GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.cmbDeviceList, New Object() {EventArgs.Empty})
+            Assert.Equal("445566", form.txt_srno.Text)
+            Close(form)
+        End Using
+    End Sub
+
 End Class
