@@ -40,6 +40,7 @@ Partial Public Class notnotTest
         GroupBoxPGM.Visible = (modelName = "AST P-GM" Or modelName = "AST P-GM +")
         GroupBoxPortable.Visible = (modelName = "AST P450" Or modelName = "AST P250")
         groupBoxPrireto.Visible = Not (GroupBoxPGM.Visible Or GroupBoxPortable.Visible)
+        groupBoxPrireto.Dock = DockStyle.Fill : GroupBoxPGM.Dock = DockStyle.Fill : GroupBoxPortable.Dock = DockStyle.Fill
     End Sub
 
     Private Sub BW_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BW.DoWork
