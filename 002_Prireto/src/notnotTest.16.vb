@@ -113,6 +113,10 @@ Partial Public Class notnotTest
                     WriteRSBT()
                 ElseIf (Flag_Write_Picker3 = True) Then
                     WritePickPicker()
+                ElseIf (Flag_Write_tCL_on_off = True) Then
+                    ' The picker's Off / Auto are the first two tCL codes.
+                    Flag_Write_tCL_on_off = False
+                    Write_Parameter("030301", Hex(cmbPicker1.SelectedIndex))
                 End If
             Catch ex As TimeoutException
                 PortExpCd = 4

@@ -139,6 +139,21 @@ Public Class MeasuringTests
         End Using
     End Sub
 
+    ' The picker's Off / Auto is written as the tCL code, and the loop goes back to reading.
+    <Fact>
+    Public Sub Parameters_PickerAutoWrittenAndReadingGoesOn()
+        Using dev As New Device("prireto.txt", "/dev/ttyUSB59")
+            Dim form As notnotTest = Connect(dev)
+            form.cmbPicker1.SelectedIndex = 1
+            GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.cmbPicker1, New Object() {EventArgs.Empty})
+            Assert.True(WaitFor(Function() form._StatusbarText.Text = "Write Sucessfully"))
+            Assert.Contains(dev.Log, Function(line) line.Contains("01WD0303010001"))
+            Dim requests As Integer = dev.Log.Length
+            Assert.True(WaitFor(Function() dev.Log.Skip(requests).Any(Function(line) line.Contains("01RD000008"))))
+            Close(form)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Parameters_SigmaOutOfRange_ShowsMessageAndKeepsValue()
         Using dev As New Device("prireto.txt", "/dev/ttyUSB66"), boxes As New Dialogs()
