@@ -189,6 +189,7 @@ Partial Public Class notnotTest
 
     Private Sub BW_Graph_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BW_Graph.DoWork
         ViewOfflineGraph()
+        FillOfflineData_ListView()
     End Sub
 #End Region
 

@@ -355,7 +355,7 @@ Partial Public Class notnotTest
         Else
             min = min + 100
         End If
-        myPane.YAxis.Scale.Min = min
+        OfflinePane.YAxis.Scale.Min = min
         Dim max As Double
         max = GetMax(ChMax_Array)
         If max > 0 Then

@@ -186,4 +186,34 @@ Public Class MeasuringTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub OfflineView_OpenLogShowsRowsAndGraph()
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "prireto-offline")
+        IO.Directory.CreateDirectory(folder)
+        Using dev As New Device("prireto.txt", "/dev/ttyUSB69")
+            Dim form As notnotTest = Connect(dev)
+            form.txtSetTime.Text = "0"
+            Dim log As String
+            Using AnswerFileDialogs(form, IO.Path.Combine(folder, "run.txt"))
+                form.btn_StartRecord.PerformClick()
+                log = IO.Directory.GetFiles(folder, "run_*.txt").Single()
+                Assert.True(WaitFor(Function() IO.File.ReadAllLines(log).Length >= 7))
+                form.btn_stopRecord.PerformClick()
+            End Using
+            Using AnswerFileDialogs(form, log)
+                form.OpenToolStripMenuItem.PerformClick()
+            End Using
+            Assert.True(WaitFor(Function() Not form.BW_Graph.IsBusy))
+            Dim rows As Integer = IO.File.ReadAllLines(log).Length - 4
+            Assert.Equal(rows, form.ListView1.Items.Count)
+            Assert.Equal(rows, form.zg_recordview.GraphPane.CurveList(0).Points.Count)
+            Assert.Equal(900, form.zg_recordview.GraphPane.YAxis.Scale.Min)
+            Assert.True(form.TabControl1.Visible)
+            form.btn_close_recordview.PerformClick()
+            Assert.False(form.TabControl1.Visible)
+            Close(form)
+        End Using
+        IO.Directory.Delete(folder, True)
+    End Sub
+
 End Class
