@@ -287,7 +287,7 @@ Partial Public Class notnotTest
         Next
         'read rest data
         result = sR.ReadToEnd
-        Dim AllData As String() = result.Split(vbCr + New String(vbLf.ToCharArray))
+        Dim AllData As String() = result.Split(New String() {Environment.NewLine}, StringSplitOptions.None)
         'lines and delimit
         For Each r As String In AllData
             tab = r.Split(delimiter.ToCharArray)

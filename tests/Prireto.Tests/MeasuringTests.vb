@@ -216,4 +216,31 @@ Public Class MeasuringTests
         IO.Directory.Delete(folder, True)
     End Sub
 
+    <Fact>
+    Public Sub Export_WritesLogToWorksheet()
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "prireto-export")
+        IO.Directory.CreateDirectory(folder)
+        Dim startFolder As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = folder
+        Using dev As New Device("prireto.txt", "/dev/ttyUSB61")
+            Dim form As notnotTest = Connect(dev)
+            form.txtSetTime.Text = "0"
+            Using AnswerFileDialogs(form, IO.Path.Combine(folder, "run.txt"))
+                form.btn_StartRecord.PerformClick()
+                Assert.True(WaitFor(Function() IO.File.ReadAllLines(IO.Directory.GetFiles(folder, "run_*.txt").Single()).Length >= 6))
+                form.btn_stopRecord.PerformClick()
+            End Using
+            form.ExcelWorksheetToolStripMenuItem.PerformClick()
+            Assert.True(WaitFor(Function() Not form.BW_ExportExcel.IsBusy))
+            Dim log As String() = IO.File.ReadAllLines(IO.Directory.GetFiles(folder, "run_*.txt").Single())
+            Dim sheet As String() = IO.File.ReadAllLines(IO.Path.Combine(folder, "Export1.xls"))
+            Assert.Equal("table1", sheet(0))
+            Assert.Equal("DATE" & vbTab & "TIME" & vbTab & "HOT TEMPERATURE " & vbTab & " EMISSIVITY", sheet(1))
+            Assert.Equal(log.Skip(4), sheet.Skip(2).Take(log.Length - 4))
+            Close(form)
+        End Using
+        Environment.CurrentDirectory = startFolder
+        IO.Directory.Delete(folder, True)
+    End Sub
+
 End Class
