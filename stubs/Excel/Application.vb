@@ -17,34 +17,14 @@ Public Class Application
         End Get
     End Property
 
-    Private ShownValue As Boolean
-
-    ''' <summary>
-    ''' Making Excel visible shows the user the open workbooks. With no Excel window to show them
-    ''' in, each open workbook is written out as a text file instead (to its saved file name, or
-    ''' to BookN.txt in the temporary folder if it was never saved), so what the user would see can
-    ''' be read.
-    ''' </summary>
+    ' Only kept: there is no Excel window to show.
     Public Property Visible As Boolean
-        Get
-            Return ShownValue
-        End Get
-        Set(ByVal value As Boolean)
-            ShownValue = value
-            If value Then
-                For Each book As Workbook In Workbooks.Open
-                    book.Save()
-                Next
-            End If
-        End Set
-    End Property
 
     ''' <summary>
     ''' Ends the program; workbooks not saved are dropped, as Excel drops them when told to quit.
     ''' </summary>
     Public Sub Quit()
         Workbooks.Open.Clear()
-        ShownValue = False
     End Sub
 
 End Class
@@ -52,14 +32,12 @@ End Class
 Public Class Workbooks
 
     Friend ReadOnly Open As New List(Of Workbook)
-    Private Added As Integer
 
     ''' <summary>
-    ''' A new workbook with three empty worksheets, named Book1, Book2, ... as Excel names them.
+    ''' A new workbook with three empty worksheets.
     ''' </summary>
     Public Function Add() As Workbook
-        Added += 1
-        Dim book As New Workbook(Me, "Book" & Added)
+        Dim book As New Workbook(Me)
         Open.Add(book)
         Return book
     End Function

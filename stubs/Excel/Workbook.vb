@@ -6,14 +6,12 @@ Imports System.Reflection
 Public Class Workbook
 
     Private ReadOnly Owner As Workbooks
-    Private ReadOnly Name As String
     Private FileName As String
 
     Public ReadOnly Property Worksheets As New Worksheets
 
-    Friend Sub New(ByVal owner As Workbooks, ByVal name As String)
+    Friend Sub New(ByVal owner As Workbooks)
         Me.Owner = owner
-        Me.Name = name
         For sheet As Integer = 1 To 3
             Worksheets.Items.Add(New Worksheet("Sheet" & sheet))
         Next
@@ -43,10 +41,8 @@ Public Class Workbook
     ''' Writes every worksheet that holds cells, in sheet order: a line with the sheet's name, then
     ''' one line per row from row 1 to the last row used, the cells from column A to the last
     ''' column used separated by tabs (empty cells stay empty). A blank line separates two sheets.
-    ''' A workbook never saved under a name goes to its BookN.txt in the temporary folder.
     ''' </summary>
     Friend Sub Save()
-        If FileName Is Nothing Then FileName = Path.Combine(Path.GetTempPath(), Name & ".txt")
         Using writer As New StreamWriter(FileName, False)
             Dim first As Boolean = True
             For Each sheet As Worksheet In Worksheets.Items
