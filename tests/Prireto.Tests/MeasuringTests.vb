@@ -69,10 +69,13 @@ Public Class MeasuringTests
     End Sub
 
     <Fact>
-    Public Sub Connect_NoDeviceAtAddress_ShowsNoDataMessage()
+    Public Sub Connect_NoPortOrNoDevice_ShowsTheProgramsMessage()
         Using dev As New Device("prireto.txt", "/dev/ttyUSB63")
             Dim form As New notnotTest()
             form.Show()
+            form.cmbComPort.SelectedIndex = -1
+            form.btn_Connect.PerformClick()
+            Assert.StartsWith("Could not open the COM port.", form._StatusbarText.Text)
             form.cmbComPort.SelectedItem = dev.PortName
             form.cmbAddress.SelectedItem = 5
             form.btn_Connect.PerformClick()
