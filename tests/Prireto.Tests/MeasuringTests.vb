@@ -3,42 +3,7 @@ Imports Prireto
 ' The measuring jobs of Prireto's main form, driven as the program joins them, with the simulator
 ' (stubs/PyroSim, Prireto's fixed model) as the device.
 Public Class MeasuringTests
-
-    ' Module1 keeps the program's state for the process' lifetime: each test starts as a new run.
-    Public Sub New()
-        If sp.IsOpen Then sp.Close()
-        ConnectedAddArrayList.Clear()
-        modelName = ""
-        getModelNAme = True
-    End Sub
-
-    ' Pumps the form's messages until done() holds or the time is up.
-    Private Shared Function WaitFor(done As Func(Of Boolean), Optional seconds As Integer = 15) As Boolean
-        Dim limit As Date = Now.AddSeconds(seconds)
-        Do Until done() OrElse Now > limit
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-        Return done()
-    End Function
-
-    ' Opens the form and connects it to dev at address 1 as a user does.
-    Private Shared Function Connect(dev As Device) As notnotTest
-        Dim form As New notnotTest()
-        form.Show()
-        form.cmbComPort.SelectedItem = dev.PortName
-        form.btn_Connect.PerformClick()
-        Assert.True(WaitFor(Function() form.cmbDeviceList.Items.Count = 1 AndAlso form.txt_srno.Text <> ""))
-        Return form
-    End Function
-
-    Private Shared Sub Close(form As notnotTest)
-        ' The measuring loop runs while the form's BW1_start is set; the program ends it by exiting.
-        GetType(notnotTest).GetField("BW1_start", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, False)
-        WaitFor(Function() Not form.BW1.IsBusy AndAlso Not form.BW.IsBusy)
-        form.Close()
-        If sp.IsOpen Then sp.Close()
-    End Sub
+    Inherits MainFormTests
 
     <Fact>
     Public Sub Start_FillsListsAndShowsFixedModelPanel()
@@ -58,7 +23,7 @@ Public Class MeasuringTests
     <Fact>
     Public Sub Connect_ShowsDeviceAndRecordsModel()
         Using dev As New Device("prireto.txt", "/dev/ttyUSB62")
-            Dim form As notnotTest = Connect(dev)
+            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
             Assert.Equal("445566", form.txt_srno.Text)
             Assert.Equal("12.03", form.txt_swver.Text)
             Assert.Equal("SIM FIX", modelName)
@@ -85,39 +50,10 @@ Public Class MeasuringTests
             Close(form)
         End Using
     End Sub
-    ' Raises a control's event as Windows does (OnLostFocus, OnValidated, ...).
-    Private Shared Sub Raise(control As Control, method As String)
-        GetType(Control).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, New Object() {EventArgs.Empty})
-    End Sub
-
-    ' Answers the form's file dialogs with path while it runs.
-    Private Shared Function AnswerFileDialogs(form As notnotTest, path As String) As Timer
-        Dim ticker As New Timer With {.Interval = 50}
-        AddHandler ticker.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                    If f.GetType().Name = "DialogForm" Then
-                        ' Types the name into the file name box and presses Open / Save.
-                        Dim controls As New List(Of Control)
-                        Dim pending As New Queue(Of Control)({f})
-                        Do While pending.Count > 0
-                            For Each c As Control In pending.Dequeue().Controls
-                                controls.Add(c) : pending.Enqueue(c)
-                            Next
-                        Loop
-                        controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
-                        controls.OfType(Of Button).First(Function(b) b.Text.Contains("Open") OrElse b.Text.Contains("Save")).PerformClick()
-                    End If
-                Next
-            End Sub
-        ticker.Start()
-        Return ticker
-    End Function
-
     <Fact>
     Public Sub LiveTemperature_ShowsReadingsAndTrend()
         Using dev As New Device("prireto.txt", "/dev/ttyUSB64")
-            Dim form As notnotTest = Connect(dev)
+            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
             Assert.True(WaitFor(Function() form.lblTemperature.Text = "1000" AndAlso form.txt_inttemp.Text = "35"))
             Assert.Equal("0.95", form.txt_CalEmiss.Text)
             Assert.True(WaitFor(Function() form.zg1.GraphPane.CurveList(0).Points.Count > 0))
@@ -131,7 +67,7 @@ Public Class MeasuringTests
     <Fact>
     Public Sub Parameters_EmissivityWrittenAndReadBack()
         Using dev As New Device("prireto.txt", "/dev/ttyUSB65")
-            Dim form As notnotTest = Connect(dev)
+            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
             form.txt_emiss.Value = 0.8D
             Raise(form.txt_emiss, "OnLostFocus")
             Assert.True(WaitFor(Function() form._StatusbarText.Text = "Write Sucessfully"))
@@ -146,9 +82,9 @@ Public Class MeasuringTests
     <Fact>
     Public Sub Parameters_PickerAutoWrittenAndReadingGoesOn()
         Using dev As New Device("prireto.txt", "/dev/ttyUSB59")
-            Dim form As notnotTest = Connect(dev)
+            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
             form.cmbPicker1.SelectedIndex = 1
-            GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.cmbPicker1, New Object() {EventArgs.Empty})
+            Raise(form.cmbPicker1, "OnSelectionChangeCommitted")
             Assert.True(WaitFor(Function() form._StatusbarText.Text = "Write Sucessfully"))
             Assert.Contains(dev.Log, Function(line) line.Contains("01WD0303010001"))
             Dim requests As Integer = dev.Log.Length
@@ -160,7 +96,7 @@ Public Class MeasuringTests
     <Fact>
     Public Sub Parameters_SigmaOutOfRange_ShowsMessageAndKeepsValue()
         Using dev As New Device("prireto.txt", "/dev/ttyUSB66"), boxes As New Dialogs()
-            Dim form As notnotTest = Connect(dev)
+            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
             form.txt_sigma.Text = "150"
             Raise(form.txt_sigma, "OnValidated")
             Assert.Contains("Sigma value should be within 0 to 99", boxes.Texts)
@@ -174,10 +110,10 @@ Public Class MeasuringTests
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "prireto-record")
         IO.Directory.CreateDirectory(folder)
         Using dev As New Device("prireto.txt", "/dev/ttyUSB67")
-            Dim form As notnotTest = Connect(dev)
+            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
             form.txtSetTime.Text = "0"
             Dim log As String
-            Using AnswerFileDialogs(form, IO.Path.Combine(folder, "run.txt"))
+            Using AnswerFileDialogs(IO.Path.Combine(folder, "run.txt"))
                 form.btn_StartRecord.PerformClick()
                 log = IO.Directory.GetFiles(folder, "run_*.txt").Single()
                 Assert.True(WaitFor(Function() IO.File.ReadAllLines(log).Length >= 7))
@@ -193,7 +129,7 @@ Public Class MeasuringTests
     <Fact>
     Public Sub SpotSize_OpensAndCloses()
         Using dev As New Device("prireto.txt", "/dev/ttyUSB68")
-            Dim form As notnotTest = Connect(dev)
+            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
             form.SpotSizeCalculationToolStripMenuItem.PerformClick()
             Assert.True(form.grp_spotsize.Visible)
             form.btn_close_spotsizepanel.PerformClick()
@@ -208,14 +144,14 @@ Public Class MeasuringTests
     <Fact>
     Public Sub DeviceList_ChoosingADeviceShowsItsValues()
         Using dev As New Device("prireto2.txt", "/dev/ttyUSB69")
-            Dim form As notnotTest = Connect(dev)
+            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
             Assert.True(WaitFor(Function() Not form.BW.IsBusy))
             form.btn_disconnect.PerformClick()
             form.cmbAddress.SelectedIndex = 1
             form.btn_Connect.PerformClick()
             Assert.True(WaitFor(Function() form.cmbDeviceList.Items.Count = 2 AndAlso form.txt_srno.Text = "778899"))
             form.cmbDeviceList.SelectedIndex = 0
-            GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.cmbDeviceList, New Object() {EventArgs.Empty})
+            Raise(form.cmbDeviceList, "OnSelectionChangeCommitted")
             Assert.Equal("445566", form.txt_srno.Text)
             Close(form)
         End Using
@@ -226,16 +162,16 @@ Public Class MeasuringTests
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "prireto-offline")
         IO.Directory.CreateDirectory(folder)
         Using dev As New Device("prireto.txt", "/dev/ttyUSB69")
-            Dim form As notnotTest = Connect(dev)
+            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
             form.txtSetTime.Text = "0"
             Dim log As String
-            Using AnswerFileDialogs(form, IO.Path.Combine(folder, "run.txt"))
+            Using AnswerFileDialogs(IO.Path.Combine(folder, "run.txt"))
                 form.btn_StartRecord.PerformClick()
                 log = IO.Directory.GetFiles(folder, "run_*.txt").Single()
                 Assert.True(WaitFor(Function() IO.File.ReadAllLines(log).Length >= 7))
                 form.btn_stopRecord.PerformClick()
             End Using
-            Using AnswerFileDialogs(form, log)
+            Using AnswerFileDialogs(log)
                 form.OpenToolStripMenuItem.PerformClick()
             End Using
             Assert.True(WaitFor(Function() Not form.BW_Graph.IsBusy))
@@ -258,9 +194,9 @@ Public Class MeasuringTests
         Dim startFolder As String = Environment.CurrentDirectory
         Environment.CurrentDirectory = folder
         Using dev As New Device("prireto.txt", "/dev/ttyUSB61")
-            Dim form As notnotTest = Connect(dev)
+            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
             form.txtSetTime.Text = "0"
-            Using AnswerFileDialogs(form, IO.Path.Combine(folder, "run.txt"))
+            Using AnswerFileDialogs(IO.Path.Combine(folder, "run.txt"))
                 form.btn_StartRecord.PerformClick()
                 Assert.True(WaitFor(Function() IO.File.ReadAllLines(IO.Directory.GetFiles(folder, "run_*.txt").Single()).Length >= 6))
                 form.btn_stopRecord.PerformClick()
