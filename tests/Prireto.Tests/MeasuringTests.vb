@@ -105,22 +105,26 @@ Public Class MeasuringTests
         End Using
     End Sub
 
+    ' Records a log of a few readings in folder through the Record panel's start and stop buttons.
+    Private Shared Function RecordLog(form As notnotTest, folder As String) As String
+        form.txtSetTime.Text = "0"
+        Using AnswerFileDialogs(IO.Path.Combine(folder, "run.txt"))
+            form.btn_StartRecord.PerformClick()
+            Dim log As String = IO.Directory.GetFiles(folder, "run_*.txt").Single()
+            Assert.True(WaitFor(Function() IO.File.ReadAllLines(log).Length >= 7))
+            form.btn_stopRecord.PerformClick()
+            Return log
+        End Using
+    End Function
+
     <Fact>
     Public Sub Record_LogsReadings()
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "prireto-record")
         IO.Directory.CreateDirectory(folder)
         Using dev As New Device("prireto.txt", "/dev/ttyUSB67")
             Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
-            form.txtSetTime.Text = "0"
-            Dim log As String
-            Using AnswerFileDialogs(IO.Path.Combine(folder, "run.txt"))
-                form.btn_StartRecord.PerformClick()
-                log = IO.Directory.GetFiles(folder, "run_*.txt").Single()
-                Assert.True(WaitFor(Function() IO.File.ReadAllLines(log).Length >= 7))
-                form.btn_stopRecord.PerformClick()
-                Assert.Contains("1000" & ChrW(176) & "C", IO.File.ReadAllLines(log)(5))
-
-            End Using
+            Dim log As String = RecordLog(form, folder)
+            Assert.Contains("1000" & ChrW(176) & "C", IO.File.ReadAllLines(log)(5))
             Close(form)
         End Using
         IO.Directory.Delete(folder, True)
@@ -163,14 +167,7 @@ Public Class MeasuringTests
         IO.Directory.CreateDirectory(folder)
         Using dev As New Device("prireto.txt", "/dev/ttyUSB69")
             Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
-            form.txtSetTime.Text = "0"
-            Dim log As String
-            Using AnswerFileDialogs(IO.Path.Combine(folder, "run.txt"))
-                form.btn_StartRecord.PerformClick()
-                log = IO.Directory.GetFiles(folder, "run_*.txt").Single()
-                Assert.True(WaitFor(Function() IO.File.ReadAllLines(log).Length >= 7))
-                form.btn_stopRecord.PerformClick()
-            End Using
+            Dim log As String = RecordLog(form, folder)
             Using AnswerFileDialogs(log)
                 form.OpenToolStripMenuItem.PerformClick()
             End Using
@@ -195,15 +192,9 @@ Public Class MeasuringTests
         Environment.CurrentDirectory = folder
         Using dev As New Device("prireto.txt", "/dev/ttyUSB61")
             Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
-            form.txtSetTime.Text = "0"
-            Using AnswerFileDialogs(IO.Path.Combine(folder, "run.txt"))
-                form.btn_StartRecord.PerformClick()
-                Assert.True(WaitFor(Function() IO.File.ReadAllLines(IO.Directory.GetFiles(folder, "run_*.txt").Single()).Length >= 6))
-                form.btn_stopRecord.PerformClick()
-            End Using
+            Dim log As String() = IO.File.ReadAllLines(RecordLog(form, folder))
             form.ExcelWorksheetToolStripMenuItem.PerformClick()
             Assert.True(WaitFor(Function() Not form.BW_ExportExcel.IsBusy))
-            Dim log As String() = IO.File.ReadAllLines(IO.Directory.GetFiles(folder, "run_*.txt").Single())
             Dim sheet As String() = IO.File.ReadAllLines(IO.Path.Combine(folder, "Export1.xls"))
             Assert.Equal("table1", sheet(0))
             Assert.Equal("DATE" & vbTab & "TIME" & vbTab & "HOT TEMPERATURE " & vbTab & " EMISSIVITY", sheet(1))
