@@ -43,6 +43,10 @@ Partial Public Class notnotTest
         groupBoxPrireto.Dock = DockStyle.Fill : GroupBoxPGM.Dock = DockStyle.Fill : GroupBoxPortable.Dock = DockStyle.Fill
     End Sub
 
+    Private Sub XpPanel1_Temp_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles XpPanel1_Temp.Paint
+
+    End Sub
+
     Private Sub BW_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BW.DoWork
         ' A P450 / P250 is read by Timer1P450 (BWP450).
         If Not (modelName = "AST P450" Or modelName = "AST P250") Then Main2()
