@@ -3,6 +3,7 @@ Imports Prireto
 ' What the tests of Prireto's main form share: each test starts as a new run of the program and
 ' drives the form as a user does, with the simulator (stubs/PyroSim) as the device.
 Public MustInherit Class MainFormTests
+    Implements IDisposable
 
     ' Module1 keeps the program's state for the process' lifetime: each test starts as a new run.
     Protected Sub New()
@@ -42,24 +43,16 @@ Public MustInherit Class MainFormTests
         Return WaitFor(Function() Array.Exists(dev.Log, Function(line) line.StartsWith("request") AndAlso line.Contains(text)))
     End Function
 
-    ' Answers the form's file dialogs with path while it runs: types it and presses Open / Save.
-    Protected Shared Function AnswerFileDialogs(path As String) As Timer
-        Dim ticker As New Timer With {.Interval = 50}
+    ' Answers dialog while the form shows it with path: types it and presses Open / Save, again
+    ' until the dialog is gone (a press while it is still opening is lost).
+    Protected Shared Function AnswerFileDialog(dialog As FileDialog, path As String) As Timer
+        Dim ticker As New Timer With {.Interval = 250}
         AddHandler ticker.Tick,
             Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                    If f.GetType().Name = "DialogForm" Then
-                        Dim controls As New List(Of Control)
-                        Dim pending As New Queue(Of Control)({f})
-                        Do While pending.Count > 0
-                            For Each c As Control In pending.Dequeue().Controls
-                                controls.Add(c) : pending.Enqueue(c)
-                            Next
-                        Loop
-                        controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
-                        controls.OfType(Of Button).First(Function(b) b.Text.Contains("Open") OrElse b.Text.Contains("Save")).PerformClick()
-                    End If
-                Next
+                Dim shown As Form = GetType(CommonDialog).GetField("form", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
+                If shown Is Nothing OrElse Not shown.Visible Then Return
+                CType(GetType(FileDialog).GetField("fileNameComboBox", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog), ComboBox).Text = path
+                CType(GetType(FileDialog).GetField("openSaveButton", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog), Button).PerformClick()
             End Sub
         ticker.Start()
         Return ticker
@@ -72,6 +65,13 @@ Public MustInherit Class MainFormTests
         WaitFor(Function() Not (form.BW.IsBusy Or form.BW1.IsBusy Or form.BW1PGM.IsBusy Or form.BWP450.IsBusy Or form.BW1P450.IsBusy))
         form.Close()
         If sp.IsOpen Then sp.Close()
+    End Sub
+
+    ' A test that failed before closing its form leaves the form's workers using the port: close it.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each form As notnotTest In Application.OpenForms.OfType(Of notnotTest).ToList()
+            Close(form)
+        Next
     End Sub
 
 End Class

@@ -108,7 +108,7 @@ Public Class MeasuringTests
     ' Records a log of a few readings in folder through the Record panel's start and stop buttons.
     Private Shared Function RecordLog(form As notnotTest, folder As String) As String
         form.txtSetTime.Text = "0"
-        Using AnswerFileDialogs(IO.Path.Combine(folder, "run.txt"))
+        Using AnswerFileDialog(form.SaveFileDialog1, IO.Path.Combine(folder, "run.txt"))
             form.btn_StartRecord.PerformClick()
             Dim log As String = IO.Directory.GetFiles(folder, "run_*.txt").Single()
             Assert.True(WaitFor(Function() IO.File.ReadAllLines(log).Length >= 7))
@@ -119,7 +119,7 @@ Public Class MeasuringTests
 
     <Fact>
     Public Sub Record_LogsReadings()
-        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "prireto-record")
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "prireto-record-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         Using dev As New Device("prireto.txt", "/dev/ttyUSB67")
             Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
@@ -163,12 +163,12 @@ Public Class MeasuringTests
 
     <Fact>
     Public Sub OfflineView_OpenLogShowsRowsAndGraph()
-        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "prireto-offline")
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "prireto-offline-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         Using dev As New Device("prireto.txt", "/dev/ttyUSB69")
             Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
             Dim log As String = RecordLog(form, folder)
-            Using AnswerFileDialogs(log)
+            Using AnswerFileDialog(form.OpenFileDialog1, log)
                 form.OpenToolStripMenuItem.PerformClick()
             End Using
             Assert.True(WaitFor(Function() Not form.BW_Graph.IsBusy))
@@ -186,7 +186,7 @@ Public Class MeasuringTests
 
     <Fact>
     Public Sub Export_WritesLogToWorksheet()
-        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "prireto-export")
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "prireto-export-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         Dim startFolder As String = Environment.CurrentDirectory
         Environment.CurrentDirectory = folder

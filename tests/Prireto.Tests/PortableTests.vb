@@ -78,12 +78,12 @@ Public Class PortableTests
             form.rdShowEvents.PerformClick()
             Assert.Equal("3", form.lblEventsP450.Text)
 
-            Using AnswerFileDialogs(file)
+            Using AnswerFileDialog(form.SaveFileDialog1, file)
                 form.rdSaveallEvents.PerformClick()
             End Using
             Assert.Equal("1" & vbTab & "12/03/24" & vbTab & "10:15:00" & vbTab & "1200" & vbTab & "0.95", IO.File.ReadAllLines(file)(0))
 
-            Using AnswerFileDialogs(file)
+            Using AnswerFileDialog(form.OpenFileDialog1P450, file)
                 form.rdLoadEvents.PerformClick()
             End Using
             Assert.Equal(3, form.ListViewRecordP450.Items.Count)
