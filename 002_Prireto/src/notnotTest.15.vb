@@ -18,23 +18,11 @@ Partial Public Class notnotTest
         RecdValWoHex = ReadTenBytes
         If ReadTenBytes Then INCRT = 10 Else If ReadSixByte Then INCRT = 6 Else INCRT = 4
 
-        ' The address goes out as two hex digits, e.g. 12 -> "0C".
-        strAdd = Hex(strAdd)
-        If Len(strAdd) = 1 Then strAdd = "0" & strAdd
-        strcmd = strAdd & "RD" & Read_from & strItems
-        ModMT500Protocol.HexString(strcmd)
-        strcmd = Chr(STX) & strcmd & Chr(ETX) & Mid(Hex(ModMT500Protocol.totstrvalue + 3), 2, 2) & Chr(0)
-
         Data_Array.Clear()
         PortExpCd = 0
         ErrorCode = 0
         Try
-            ComPort.BaudRate = intBaudRate
-            ComPort.NewLine = Chr(0)
-            ComPort.ReadTimeout = 1000
-            ComPort.DiscardInBuffer()
-            ComPort.Write(strcmd)
-            strRecdValue = ComPort.ReadLine()
+            Send_Frame("RD" & Read_from & strItems, intBaudRate, strAdd, ComPort)
             If CheckMeterReceivedData(strRecdValue) Then
                 For index As Integer = 0 To noofitems - 1
                     If RecdValWoHex Then
@@ -67,23 +55,11 @@ Partial Public Class notnotTest
     ''' failure (1 I/O, 2 invalid operation, 3 access denied, 4 no reply in time).
     ''' </summary>
     Private Sub Write_Segment_rev1(ByVal strSegment As String, ByVal strValue As String, ByVal intBaudRate As Integer, ByVal strAdd As String, ByVal ComPort As IO.Ports.SerialPort)
-        strValue = strValue.PadLeft(4, "0"c)
-        strAdd = Hex(strAdd)
-        If Len(strAdd) = 1 Then strAdd = "0" & strAdd
-        strcmd = strAdd & "WD" & strSegment & strValue
-        ModMT500Protocol.HexString(strcmd)
-        strcmd = Chr(STX) & strcmd & Chr(ETX) & Mid(Hex(ModMT500Protocol.totstrvalue + 3), 2, 2) & Chr(0)
-
         WriteSucessful = False
         PortExpCd = 0
         ErrorCode = 0
         Try
-            ComPort.BaudRate = intBaudRate
-            ComPort.NewLine = Chr(0)
-            ComPort.ReadTimeout = 1000
-            ComPort.DiscardInBuffer()
-            ComPort.Write(strcmd)
-            strRecdValue = ComPort.ReadLine()
+            Send_Frame("WD" & strSegment & strValue.PadLeft(4, "0"c), intBaudRate, strAdd, ComPort)
             If CheckAcknowledgement(strRecdValue) Then
                 WriteSucessful = True
             Else
@@ -102,6 +78,26 @@ Partial Public Class notnotTest
         Catch ex As TimeoutException
             PortExpCd = 4
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Sends strCommand to the device at decimal address strAdd, framed as the protocol module
+    ''' frames it (STX, address as two hex digits, command, ETX, checksum, NUL), and reads the
+    ''' reply line into strRecdValue. Port failures and a read timeout reach the caller.
+    ''' </summary>
+    Private Sub Send_Frame(ByVal strCommand As String, ByVal intBaudRate As Integer, ByVal strAdd As String, ByVal ComPort As IO.Ports.SerialPort)
+        ' The address goes out as two hex digits, e.g. 12 -> "0C".
+        strAdd = Hex(strAdd)
+        If Len(strAdd) = 1 Then strAdd = "0" & strAdd
+        strcmd = strAdd & strCommand
+        ModMT500Protocol.HexString(strcmd)
+        strcmd = Chr(STX) & strcmd & Chr(ETX) & Mid(Hex(ModMT500Protocol.totstrvalue + 3), 2, 2) & Chr(0)
+        ComPort.BaudRate = intBaudRate
+        ComPort.NewLine = Chr(0)
+        ComPort.ReadTimeout = 1000
+        ComPort.DiscardInBuffer()
+        ComPort.Write(strcmd)
+        strRecdValue = ComPort.ReadLine()
     End Sub
 #End Region
 
