@@ -23,13 +23,14 @@ Public MustInherit Class MainFormTests
         Return done()
     End Function
 
-    ' Opens the form and connects it to dev at address 1 as a user does; waits for the serial number.
+    ' Opens the form and connects it to dev at address 1 as a user does; waits for the serial number
+    ' and for the connect worker to end, as the port serves one routine at a time.
     Protected Shared Function Connect(dev As Device, serialNumber As Func(Of notnotTest, String)) As notnotTest
         Dim form As New notnotTest()
         form.Show()
         form.cmbComPort.SelectedItem = dev.PortName
         form.btn_Connect.PerformClick()
-        Assert.True(WaitFor(Function() serialNumber(form) <> ""))
+        Assert.True(WaitFor(Function() serialNumber(form) <> "" AndAlso Not form.BW.IsBusy AndAlso Not form.BWP450.IsBusy))
         Return form
     End Function
 

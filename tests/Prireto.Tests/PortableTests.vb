@@ -27,6 +27,7 @@ Public Class PortableTests
             Dim form As notnotTest = Connect(dev, Function(f) f.txt_srnoPGM.Text)
             form.txt_emissPGM.Value = 0.9D
             Raise(form.txt_emissPGM, "OnLostFocus")
+            Assert.True(WaitFor(Function() Not form.Flag_Write_Emissivity))
             Assert.True(Received(dev, "WD0400010384"))
             form.cmbUnitPGM.SelectedIndex = 1
             Raise(form.cmbUnitPGM, "OnSelectionChangeCommitted")
@@ -59,10 +60,11 @@ Public Class PortableTests
             Dim form As notnotTest = Connect(dev, Function(f) f.txt_srnoP450.Text)
             form.txt_emissP450.Value = 0.9D
             Raise(form.txt_emissP450, "OnLostFocus")
+            Assert.True(WaitFor(Function() Not form.Flag_Write_Emissivity))
             Assert.True(Received(dev, "WD0400010384"))
             form.cmbUnitP450.SelectedIndex = 1
             Raise(form.cmbUnitP450, "OnSelectionChangeCommitted")
-            Assert.True(WaitFor(Function() form.txt_basicrangeP450.Text = "572°F...3632°F"))
+            Assert.True(WaitFor(Function() form.txt_basicrangeP450.Text = "572°F...3632°F" AndAlso Not form.Flag_Write_Unit))
             form.cmb_tCL1P450.SelectedIndex = 2
             Raise(form.cmb_tCL1P450, "OnSelectionChangeCommitted")
             Assert.True(Received(dev, "WD0303010002"))
