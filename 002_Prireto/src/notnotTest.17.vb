@@ -9,28 +9,6 @@ Partial Public Class notnotTest
         MAin2_P450()
     End Sub
 
-    ''' <summary>
-    ''' The P450 / P250 read/write loop, as BW1PGM_DoWork is for P-GM: each pass reads the internal
-    ''' temperature, or runs the one write a handler asked for.
-    ''' </summary>
-    Private Sub BW1P450_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BW1P450.DoWork
-        Control.CheckForIllegalCrossThreadCalls = False
-        Do Until BW1_start = False
-            Flag_Process = False
-            If (Flag_Read = True) Then
-                Read_From_PyrometerPGM()
-            ElseIf (Flag_Write_Emissivity = True) Then
-                Write_Emissivity_SegmentPGM()
-            ElseIf (Flag_Write_Unit = True) Then
-                Write_Unit_SegmentPGM()
-            ElseIf (Flag_Write_tCL = True) Then
-                Write_tCL_SegmentPGM()
-            End If
-            Flag_Process = True
-            FlushMemory()
-        Loop
-    End Sub
-
     Private Sub BW1P450_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles BW1P450.Disposed
         BW1_start = False
     End Sub

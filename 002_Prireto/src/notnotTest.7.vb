@@ -491,7 +491,7 @@ Partial Public Class notnotTest
     ''' and clears its own flag, so the next pass returns to reading. Flag_Process is False only
     ''' while a step runs. Unit_Conversion runs once, after BW1_start goes False.
     ''' </summary>
-    Private Sub BW1PGM_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BW1PGM.DoWork
+    Private Sub BW1PGM_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BW1PGM.DoWork, BW1P450.DoWork
 
         Control.CheckForIllegalCrossThreadCalls = False
 
