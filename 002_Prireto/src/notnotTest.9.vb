@@ -222,7 +222,7 @@ Partial Public Class notnotTest
                     ' the visible time width stays the same while the axis moves right.
                     If timestamp > xScale.Max Then
                         Dim Span As Double = xScale.Max - xScale.Min
-                        xScale.Max = CType(New XDate(DateTime.Now.AddSeconds(Timer1.Interval)), Double)
+                        xScale.Max = CType(New XDate(DateTime.Now.AddMilliseconds(Timer1.Interval)), Double)
                         xScale.Min = xScale.Max - Span
                     Else
 

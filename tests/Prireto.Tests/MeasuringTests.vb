@@ -56,7 +56,11 @@ Public Class MeasuringTests
             Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
             Assert.True(WaitFor(Function() form.lblTemperature.Text = "1000" AndAlso form.txt_inttemp.Text = "35"))
             Assert.Equal("0.95", form.txt_CalEmiss.Text)
-            Assert.True(WaitFor(Function() form.zg1.GraphPane.CurveList(0).Points.Count > 0))
+            ' Once a reading passes the first window's right edge, the window slides to hold it.
+            Dim pane = form.zg1.GraphPane, firstMax As Double = pane.XAxis.Scale.Max
+            Dim newest As Func(Of Double) = Function() pane.CurveList(0).Points(pane.CurveList(0).Points.Count - 1).X
+            Assert.True(WaitFor(Function() pane.CurveList(0).Points.Count > 0 AndAlso newest() > firstMax))
+            Assert.InRange(newest(), pane.XAxis.Scale.Min, pane.XAxis.Scale.Max)
             form.txtMax.Text = "1500" : form.txtMin.Text = "500"
             Raise(form.txtMax, "OnValidated")
             Assert.Equal(1500, form.zg1.GraphPane.YAxis.Scale.Max)
