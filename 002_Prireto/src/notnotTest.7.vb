@@ -622,6 +622,7 @@ Partial Public Class notnotTest
         Write_Segment_rev1("030301", Hex(stritem), 19200, ConnectedAddArrayList.Item(cmbDeviceList.SelectedIndex), sp)
         If WriteSucessful = True Then
             _StatusbarText.Text = "Write Sucessfully"
+            Set_Device_Value(tcl_Array_PyroValue, cmbDeviceList.SelectedIndex, stritem)
         Else
             View_Port_Or_ErrorCode_Message()
         End If

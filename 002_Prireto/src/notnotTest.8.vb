@@ -70,12 +70,14 @@ Partial Public Class notnotTest
         If modelName = "AST P-GM" Or modelName = "AST P-GM +" Then
             Write_Segment_rev1("040001", Hex(Convert.ToDouble(txt_emissPGM.Value) * 1000), 19200, ConnectedAddArrayList.Item(cmbDeviceList.SelectedIndex), sp)
             If WriteSucessful = True Then
+                Emiss_Array(cmbDeviceList.SelectedIndex) = txt_emissPGM.Value
             Else
                 View_Port_Or_ErrorCode_Message()
             End If
         ElseIf modelName = "AST P450" Or modelName = "AST P250" Then
             Write_Segment_rev1("040001", Hex(Convert.ToDouble(txt_emissP450.Value) * 1000), 19200, ConnectedAddArrayList.Item(cmbDeviceList.SelectedIndex), sp)
             If WriteSucessful = True Then
+                Emiss_Array(cmbDeviceList.SelectedIndex) = txt_emissP450.Value
             Else
                 View_Port_Or_ErrorCode_Message()
             End If

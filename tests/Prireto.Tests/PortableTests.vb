@@ -33,6 +33,7 @@ Public Class PortableTests
             Raise(form.cmbUnitPGM, "OnSelectionChangeCommitted")
             Assert.True(Received(dev, "WD0201010001"))
             Assert.True(WaitFor(Function() form.txt_basicrangePGM.Text = "572°F...3632°F"))
+            Assert.Equal(0.9D, form.txt_emissPGM.Value)
             Close(form)
         End Using
     End Sub
@@ -55,19 +56,22 @@ Public Class PortableTests
     End Sub
 
     <Fact>
-    Public Sub P450_EmissivityUnitAndTCL_Written()
+    Public Sub P450_EmissivityTCLAndUnit_WrittenAndShownBack()
         Using dev As New Device("p450.txt", "/dev/ttyUSB74")
             Dim form As notnotTest = Connect(dev, Function(f) f.txt_srnoP450.Text)
             form.txt_emissP450.Value = 0.9D
             Raise(form.txt_emissP450, "OnLostFocus")
             Assert.True(WaitFor(Function() Not form.Flag_Write_Emissivity))
             Assert.True(Received(dev, "WD0400010384"))
+            form.cmb_tCL1P450.SelectedIndex = 2
+            Raise(form.cmb_tCL1P450, "OnSelectionChangeCommitted")
+            Assert.True(WaitFor(Function() Not form.Flag_Write_tCL))
+            Assert.True(Received(dev, "WD0303010002"))
             form.cmbUnitP450.SelectedIndex = 1
             Raise(form.cmbUnitP450, "OnSelectionChangeCommitted")
             Assert.True(WaitFor(Function() form.txt_basicrangeP450.Text = "572°F...3632°F" AndAlso Not form.Flag_Write_Unit))
-            form.cmb_tCL1P450.SelectedIndex = 2
-            Raise(form.cmb_tCL1P450, "OnSelectionChangeCommitted")
-            Assert.True(Received(dev, "WD0303010002"))
+            Assert.Equal(0.9D, form.txt_emissP450.Value)
+            Assert.Equal(2, form.cmb_tCL1P450.SelectedIndex)
             Close(form)
         End Using
     End Sub
