@@ -93,8 +93,8 @@ Partial Module ModMT500Protocol
             End If
 
             If CheckMeterReceivedData(RecData) Then
-                ' strAdd now holds the padded hex form, so PyroAdd1 to PyroAdd4 must be stored in
-                ' that same form to match. With no match nothing is stored, and ErrorCode stays 0.
+                ' strAdd is two-digit hex here and is compared in the decimal form PyroAdd1 and
+                ' PyroAdd2 hold. With no match nothing is stored, and ErrorCode stays 0.
                 Select Case Format(CInt("&H" & strAdd), "00")
                     Case PyroAdd1
                         ' The model number is kept as the raw 10 reply characters, with no hex

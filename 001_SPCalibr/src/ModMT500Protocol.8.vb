@@ -21,9 +21,8 @@ Partial Module ModMT500Protocol
         strPart2 = ""
         strPart3 = ""
 
-        ' The address is sent as two hex digits, and the Select below compares this converted
-        ' form, so PyroAdd1 and PyroAdd2 must hold the same padded hex text. An address matching
-        ' neither stores nothing and sets no error.
+        ' The address is sent as two hex digits; the Select below compares it in the decimal form
+        ' PyroAdd1 and PyroAdd2 hold. An address matching neither stores nothing and sets no error.
         strAdd = ConvertDecimalToHexadecimal(CInt(strAdd))
         '//for making a single digit address to double digit
         If Len(strAdd) = 1 Then
