@@ -175,7 +175,7 @@ Module ModFunction
 
 
     ''' <summary>
-    ''' Zero marks "no value yet", so an empty list leaves both at 0.
+    ''' The first item starts both values, so an empty list leaves both at 0.
     ''' </summary>
     Sub GetMaxandMinSignal(ByVal ArrayData As ArrayList)
         maxSignal = 0
@@ -183,14 +183,14 @@ Module ModFunction
         Dim TempMaxSignal As Double
         Dim TempMinSignal As Double
         For X = 0 To ArrayData.Count - 1
-            If maxSignal.Equals(0) Or (ArrayData.Item(X) > maxSignal) Then
+            If X = 0 Or (ArrayData.Item(X) > maxSignal) Then
                 maxSignal = ArrayData.Item(X)
                 TempMaxSignal = CStr(maxSignal)
             End If
         Next
 
         For Y = 0 To ArrayData.Count - 1
-            If minSignal.Equals(0) Or (ArrayData.Item(Y) < minSignal) Then
+            If Y = 0 Or (ArrayData.Item(Y) < minSignal) Then
                 minSignal = ArrayData.Item(Y)
                 TempMinSignal = CStr(minSignal)
             End If
@@ -235,12 +235,14 @@ Module ModFunction
             If mystring Is Nothing Then Exit Do
             TotLines += 1
         Loop
+        filereader.Close()
         Return TotLines
     End Function
 
     Public Function DisplayVerticalValues(ByVal PB As PictureBox, ByVal HowManyChunks As Single, ByVal MinValue As Double, ByVal MaxValue As Double) As Bitmap
         Dim DrawArea As New Bitmap(PB.Width, PB.Height)
         Dim gr As Graphics = Graphics.FromImage(DrawArea)
+        Dim LabelFont As New Font("Verdana", 8, FontStyle.Regular)
 
         Dim ActualValue As Double
         Dim txtValue As String
@@ -257,9 +259,11 @@ Module ModFunction
         For X = 0 To Height Step LineSpace
 
             txtValue = ModMT500Protocol.InsertDecimals(ActualValue)
-            gr.DrawString(txtValue, New Font("Verdana", 8, FontStyle.Regular), Brushes.Black, 1, X)
+            gr.DrawString(txtValue, LabelFont, Brushes.Black, 1, X)
             ActualValue -= ((MaxValue - MinValue) / HowManyChunks)
         Next
+        LabelFont.Dispose()
+        gr.Dispose()
         Return DrawArea
     End Function
 
@@ -281,7 +285,9 @@ Module ModFunction
         End If
         deci = Mid(dblValue, intPos + 1, Len(dblValue) - intPos)
 
-        If Len(deci) = 1 Then
+        If intPos = 0 Then
+            val = val + ".0000"
+        ElseIf Len(deci) = 1 Then
             deci = deci + "000"
             val = val + "." + deci
         ElseIf Len(deci) = 2 Then
@@ -330,13 +336,12 @@ Module ModFunction
             Dim k As Integer
 
             ' Count always equals Signals.Count here, so this condition stays true; the only exit
-            ' is k reaching Count. Each pass draws the segment worked out in the previous pass,
-            ' then works out the next end point.
+            ' is k reaching Count. Each pass works out the next end point, then from the second
+            ' pass on draws the segment to it from the previous one.
             Do While Count >= Signals.Count
                 On Error Resume Next
                 myPen3.DashStyle = Drawing2D.DashStyle.Solid
 
-                gr.DrawLine(myPen5, LeftHand, BottomCurr, RightHand, BottomPre)
                 BottomCurr = BottomPre
                 BottomPre = Signals(k)
                 ' Maps a value so maxSignal lands at the top and minSignal at the bottom. For
@@ -345,6 +350,7 @@ Module ModFunction
                 BottomPre = ((maxSignal - BottomPre) / (maxSignal - minSignal)) * PB.Height
                 LeftHand = RightHand
                 RightHand = RightHand + (width / Count)
+                If k > 0 Then gr.DrawLine(myPen5, LeftHand, BottomCurr, RightHand, BottomPre)
                 k += 1
                 If k = Count Then
                     Exit Do
@@ -605,61 +611,63 @@ Module ModFunction
                     On Error Resume Next
                     myPen3.DashStyle = Drawing2D.DashStyle.Solid
                     ''Added for Legend Changes
+                    Dim markLeft As Single = rightHand + (Width / Count)
+                    Dim markBottom As Single = ((maxSignal - Signals(k)) / (maxSignal - minSignal)) * pb.Height
                     If Signals(k) = Signal(0) Then
                         ' A marker is drawn only the first time a value equal to Signal(0) occurs;
                         ' the same rule repeats for Signal(1) to Signal(7). If Signal has fewer
                         ' entries, On Error Resume Next skips the failing lookup and no marker is
                         ' drawn for it.
                         If iCh1 = 0 Then
-                            g.DrawEllipse(myPen5, leftHand, BottomCurr, 4, 4)
+                            g.DrawEllipse(myPen5, markLeft, markBottom, 4, 4)
                         End If
                         iCh1 = iCh1 + 1
                     End If
                     If Signals(k) = Signal(1) Then
                         If iCh2 = 0 Then
-                            g.DrawEllipse(myPen5, leftHand, BottomCurr, 4, 4)
+                            g.DrawEllipse(myPen5, markLeft, markBottom, 4, 4)
                         End If
                         iCh2 = iCh2 + 1
                     End If
 
                     If Signals(k) = Signal(2) Then
                         If iCh3 = 0 Then
-                            g.DrawEllipse(myPen5, leftHand, BottomCurr, 4, 4)
+                            g.DrawEllipse(myPen5, markLeft, markBottom, 4, 4)
                         End If
                         iCh3 = iCh3 + 1
                     End If
 
                     If Signals(k) = Signal(3) Then
                         If iCh4 = 0 Then
-                            g.DrawEllipse(myPen5, leftHand, BottomCurr, 4, 4)
+                            g.DrawEllipse(myPen5, markLeft, markBottom, 4, 4)
                         End If
                         iCh4 = iCh4 + 1
                     End If
 
                     If Signals(k) = Signal(4) Then
                         If iCh5 = 0 Then
-                            g.DrawEllipse(myPen5, leftHand, BottomCurr, 4, 4)
+                            g.DrawEllipse(myPen5, markLeft, markBottom, 4, 4)
                         End If
                         iCh5 = iCh5 + 1
                     End If
 
                     If Signals(k) = Signal(5) Then
                         If iCh6 = 0 Then
-                            g.DrawEllipse(myPen5, leftHand, BottomCurr, 4, 4)
+                            g.DrawEllipse(myPen5, markLeft, markBottom, 4, 4)
                         End If
                         iCh6 = iCh6 + 1
                     End If
 
                     If Signals(k) = Signal(6) Then
                         If iCh7 = 0 Then
-                            g.DrawEllipse(myPen5, leftHand, BottomCurr, 4, 4)
+                            g.DrawEllipse(myPen5, markLeft, markBottom, 4, 4)
                         End If
                         iCh7 = iCh7 + 1
                     End If
 
                     If Signals(k) = Signal(7) Then
                         If iCh8 = 0 Then
-                            g.DrawEllipse(myPen5, leftHand, BottomCurr, 4, 4)
+                            g.DrawEllipse(myPen5, markLeft, markBottom, 4, 4)
                         End If
                         iCh8 = iCh8 + 1
                     End If
@@ -740,11 +748,11 @@ Module ModFunction
         Return CelValue
     End Function
     ''' <summary>
-    ''' Computes (value - 32) * 1.8, rounded to Integer; for example, 50 gives 32.4, stored as 32.
+    ''' Computes (value - 32) / 1.8, rounded to Integer; for example, 50 gives 10.
     ''' </summary>
     Public Function ConvertCelsiusToFahrenheit(ByVal value As Integer) As Integer
         Dim FerValue As Integer
-        FerValue = (value - 32) * 1.8
+        FerValue = (value - 32) / 1.8
         Return FerValue
     End Function
     Public Function ConvertDecimalToHexadecimal(ByVal Value As Double) As String
@@ -760,10 +768,10 @@ Module ModFunction
         ' 16 = 12), then 2 (18 Mod 16), then 1. Reversed, that is "12C".
         Do
             TempQuotient = TempDec / 16
-            ' The quotient is cut at the decimal point by text, so this relies on CStr writing "."
-            ' as the separator.
-            TempRem = InStr(CStr(TempQuotient), ".")
-            If TempRem > 0 Then TempQuotient = LSet(CStr(TempQuotient), TempRem - 1)
+            ' The quotient is cut at the decimal point, which is looked for in invariant-culture
+            ' text so that "." is the separator.
+            TempRem = InStr(TempQuotient.ToString(System.Globalization.CultureInfo.InvariantCulture), ".")
+            If TempRem > 0 Then TempQuotient = Fix(TempQuotient)
             TempRem = TempDec Mod 16
             ReDim Preserve HexArrayCollect(Index)
             HexArrayCollect(Index) = NoToHex(TempRem)
@@ -999,8 +1007,8 @@ Module ModFunction
 
 
     ''' <summary>
-    ''' STX as the first character returns True. A reply starting with Chr(strNAK) leaves the result
-    ''' unset, so it returns Nothing. Anything else returns False.
+    ''' STX as the first character returns True when ETX is third from the end. A reply starting with
+    ''' Chr(strNAK) leaves the result unset, so it returns Nothing. Anything else returns False.
     ''' </summary>
     Public Function CheckRecdString(ByVal strRecdStr As Object) As String
         '   Check for start and end characters
@@ -1015,8 +1023,7 @@ Module ModFunction
         strNAK = 15
         If Mid(strRecdStr, 1, 1) = Chr(strSTX) Then
             '   Then Must be a data transfer
-            CheckRecdString = (Mid(strRecdStr, Len(strRecdStr) - 3, 1) = Chr(strETX))
-            CheckRecdString = True
+            CheckRecdString = (Mid(strRecdStr, Len(strRecdStr) - 2, 1) = Chr(strETX))
         ElseIf Mid(strRecdStr, 1, 1) = Chr(strNAK) Then
             '   THIS IS A BAD LOT
         Else
