@@ -321,7 +321,7 @@ Partial Module ModMT500Protocol
             End If
 
             If CheckAcknowledgement(strPart1) = True Then
-                Set_GainLevel = strData
+                Select_DAcValue = strData
             Else
                 ErrorCode = Mid(strPart1, Len(strPart1), 1)
             End If
@@ -635,7 +635,7 @@ Partial Module ModMT500Protocol
             End If
 
             If CheckAcknowledgement(strPart1) = True Then
-                strGainFactor_Value4 = strData
+                strGainFactor_Value5 = strData
             Else
                 ErrorCode = Mid(strPart1, Len(strPart1), 1)
             End If
