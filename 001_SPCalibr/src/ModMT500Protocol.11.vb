@@ -46,7 +46,7 @@ Partial Module ModMT500Protocol
             If CheckAcknowledgement(strPart1) = True Then
                 ' This stores the whole payload with its address and prefix, not just the value.
                 ' For address 1 and data "1234" it stores "01WD07050100001234".
-                strGainFactor_Value5 = strData
+                strGainFactor_Value6 = strData
             Else 'Error return 
                 ' The error code is the last character of the reply. A non-digit raises
                 ' InvalidCastException, which this routine does not catch. An empty reply makes
@@ -89,7 +89,7 @@ Partial Module ModMT500Protocol
                 strPart1 = ComPort.ReadLine() 'Accept respond
             End If
             If CheckAcknowledgement(strPart1) = True Then
-                strGainFactor_Value6 = strData
+                strGainFactor_Value7 = strData
             Else 'Error return 
                 ErrorCode = CInt(Mid(strPart1, Len(strPart1), 1))
             End If
@@ -167,7 +167,7 @@ Partial Module ModMT500Protocol
                 strPart1 = ComPort.ReadLine() 'Accept respond
             End If
             If CheckAcknowledgement(strPart1) = True Then
-                strGainFactor_Value8 = strData
+                strGainFactor_Value9 = strData
             Else 'Error return 
                 ErrorCode = CInt(Mid(strPart1, Len(strPart1), 1))
             End If
