@@ -244,6 +244,7 @@ Partial Module ModMT500Protocol
 
 
     Public Sub WriteSegment15_LaserCntrl(ByVal strAdd As String, ByVal strData As String, ByVal ComPort As IO.Ports.SerialPort, ByVal frmName As Form)
+        ExcaptionCd = 0
         ' The value becomes four hex digits: "5" gives "0005" and "255" gives "00FF". Values above
         ' FFFF keep their full length.
         strItem1 = Hex(strData)
@@ -301,6 +302,7 @@ Partial Module ModMT500Protocol
         End Try
     End Sub
     Public Sub WriteSegment15_OutputRange_TwoWire(ByVal strAdd As String, ByVal cmbOutput As Double, ByVal ComPort As IO.Ports.SerialPort, ByVal frmName As Form)
+        ExcaptionCd = 0
         ' 20 gives "14", padded to "0014".
         strItem1 = Hex(CDbl(cmbOutput))
         If Len(strItem1) = 1 Then
@@ -327,13 +329,10 @@ Partial Module ModMT500Protocol
             ComPort.Write(strcmd.ToCharArray, 0, strcmd.Length)
             If Model = "Others" Then
                 Threading.Thread.Sleep(Convert.ToInt32(20))
-                strPart1 = port.ReadLine ' To avoid data mixup of 15 register
             Else
                 System.Threading.Thread.Sleep(Convert.ToInt32(4000))
-                strPart1 = port.ReadLine
             End If
-            ' The line read above is discarded, and the acknowledgement checked is the next line
-            ' from ComPort, so two lines must arrive before the timeout.
+            ' The acknowledgement checked is the single reply line read from ComPort below.
             strPart1 = ""
             ErrorCode = 0
             strPart1 = ComPort.ReadLine
@@ -352,6 +351,7 @@ Partial Module ModMT500Protocol
         End Try
     End Sub
     Public Sub WriteSegment15_OutputRange(ByVal strAdd As String, ByVal cmbOutput As ComboBox, ByVal ComPort As IO.Ports.SerialPort, ByVal frmName As Form)
+        ExcaptionCd = 0
         ' Only indexes 0 to 4 set strItem1. Any other index, including -1 with nothing selected,
         ' leaves the value from the previous call.
         If cmbOutput.SelectedIndex = 0 Then
