@@ -93,9 +93,8 @@ Partial Module ModMT500Protocol
                 MessageBox.Show("Done", "Security Lock")
             Else
                 ' The last character of the reply is taken as the device error code and converted
-                ' to Integer implicitly. A non-digit there, or an empty reply, raises an exception
-                ' that the Catch list below does not handle.
-                ErrorCode = Mid(strPart1, Len(strPart1), 1)
+                ' with Val. A non-digit there, or an empty reply, gives 0.
+                ErrorCode = Val(VB.Right(strPart1, 1))
             End If
 
             comport.DiscardInBuffer()
@@ -239,8 +238,8 @@ Partial Module ModMT500Protocol
         'Example: [02 52 44 00023703] 00H
 
         If ComPort.IsOpen Then
-            ' The body runs only on an open port. On a closed port the routine returns without
-            ' touching ExcaptionCd, ErrorCode or Flag_SwitchMode, so their previous values remain.
+            ' The body runs only on an open port. On a closed port the routine sets ExcaptionCd
+            ' to 2 and clears Flag_SwitchMode; ErrorCode keeps its previous value.
             ExcaptionCd = 0
 
             ' These locals shadow the module fields of the same names, so the module's strData,
@@ -328,6 +327,9 @@ Partial Module ModMT500Protocol
                 ExcaptionCd = 3
             End Try
 
+        Else
+            ExcaptionCd = 2
+            Flag_SwitchMode = False
         End If
     End Sub
 
@@ -372,8 +374,8 @@ Partial Module ModMT500Protocol
         strchksum = Mid(Hex(totstrvalue + 3), 2, 2)
         strcmd = Chr(2) & strData & Chr(3) & strchksum & Chr(0)
 
-        ' ExcaptionCd is not reset in this routine, so an earlier value stays unless a handler
-        ' below sets it. An IOException is not caught here and reaches the caller.
+        ' ExcaptionCd is reset here, so only a handler below can set it.
+        ExcaptionCd = 0
         ErrorCode = 0
         strPart1 = ""
         Try
@@ -411,6 +413,8 @@ Partial Module ModMT500Protocol
             ExcaptionCd = 2
 
         Catch ex As TimeoutException
+            ExcaptionCd = 3
+        Catch ex As IOException
             ExcaptionCd = 3
         End Try
 
@@ -466,8 +470,8 @@ Partial Module ModMT500Protocol
         strchksum = Mid(Hex(totstrvalue + 3), 2, 2)
         strcmd = Chr(2) & strData & Chr(3) & strchksum & Chr(0)
 
-        ' As in the DAC writer, ExcaptionCd keeps its earlier value and an IOException reaches the
-        ' caller.
+        ' As in the DAC writer, ExcaptionCd is reset here.
+        ExcaptionCd = 0
         ErrorCode = 0
         strPart1 = ""
         Try
@@ -504,6 +508,8 @@ Partial Module ModMT500Protocol
             ExcaptionCd = 2
 
         Catch ex As TimeoutException
+            ExcaptionCd = 3
+        Catch ex As IOException
             ExcaptionCd = 3
         End Try
 
@@ -694,7 +700,7 @@ Partial Module ModMT500Protocol
     Public Sub ScanDeviceAddress_UsingBaudRate_old(ByVal strBaud As Integer, ByVal startpos As Integer, ByVal ComPort As SerialPort)
 
         ' GlobalLineAddress is cleared first, so it stays empty when no valid reply arrives. A
-        ' timeout is swallowed without setting ExcaptionCd and leaves DeviceConnected as it was.
+        ' timeout clears DeviceConnected without setting ExcaptionCd.
         GlobalLineAddress = ""
         ' A startpos above 255 gives three hex digits, which are kept as they are.
         iPos = Hex(startpos)
@@ -766,7 +772,7 @@ Partial Module ModMT500Protocol
             ExcaptionCd = 2
 
         Catch ex As TimeoutException
-
+            DeviceConnected = False
         End Try
 
     End Sub
