@@ -68,7 +68,7 @@ Partial Module ModMT500Protocol
 
             ' ReadLine drops the NUL terminator, so a valid reply ends with ETX followed by
             ' exactly two checksum characters.
-            If Mid(strRecdStr, Len(strRecdStr) - 2, 1) = Chr(&H3) Then  'Third Last Byte is ETX
+            If Len(strRecdStr) > 2 AndAlso Mid(strRecdStr, Len(strRecdStr) - 2, 1) = Chr(&H3) Then  'Third Last Byte is ETX
 
                 Dim i As Integer
                 FindEtxPos = InStr(strRecdStr, Chr(&H3))
@@ -409,6 +409,7 @@ Partial Module ModMT500Protocol
         Catch TimeoutException As TimeoutException
             ExcaptionCd = 3
         Catch IOException As System.IO.IOException
+            ExcaptionCd = 3
 
         End Try
 
