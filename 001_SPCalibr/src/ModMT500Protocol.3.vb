@@ -259,8 +259,14 @@ Partial Module ModMT500Protocol
                         Tau_Dev1 = ConvertHexadecimalToDecimal(Mid(strPart1, 6, 4))
                 End Select
             Else
-                ' As in Read_Segment1, a failed conversion here is not caught in this method.
-                ErrorCode = Mid(strPart1, Len(strPart1), 1)
+                ' As in the guarded reads, a failed conversion leaves ErrorCode at 0.
+                Try
+                    ErrorCode = Mid(strPart1, Len(strPart1), 1)
+                Catch e As InvalidCastException
+
+                Catch f As ArgumentException
+
+                End Try
             End If
 
             ComPort.DiscardInBuffer()
@@ -333,10 +339,15 @@ Partial Module ModMT500Protocol
                         AllowedDiff_Dev2 = ConvertHexadecimalToDecimal(Mid(strPart1, 34, 4)) / 10
                 End Select
             Else
-                ' Unlike the guarded reads, a non-digit or empty last character here raises an
-                ' exception that none of the catches below handle. It reaches the caller and the
-                ' discards are skipped.
-                ErrorCode = Mid(strPart1, Len(strPart1), 1)
+                ' As in the guarded reads, a non-digit or empty last character leaves ErrorCode
+                ' at 0 and the discards below still run.
+                Try
+                    ErrorCode = Mid(strPart1, Len(strPart1), 1)
+                Catch e As InvalidCastException
+
+                Catch f As ArgumentException
+
+                End Try
             End If
 
             ComPort.DiscardInBuffer()
