@@ -135,6 +135,7 @@ Partial Module ModMT500Protocol
 
         strMessage = STX & strData & ETX & strCheckSum & Chr(0)
         strPart1 = "" : ErrorCode = 0
+        ExcaptionCd = 0
         Try
             ComPort.DiscardInBuffer()
             ComPort.Write(strMessage, 0, strMessage.Length)
@@ -214,6 +215,7 @@ Partial Module ModMT500Protocol
 
         strMessage = STX & strData & ETX & strCheckSum & Chr(0)
         strPart1 = "" : ErrorCode = 0
+        ExcaptionCd = 0
         Try
             ComPort.DiscardInBuffer()
             ComPort.Write(strMessage, 0, strMessage.Length)
@@ -309,6 +311,7 @@ Partial Module ModMT500Protocol
                 Try
                     ErrorCode = CInt(Mid(strPart1, Len(strPart1), 1))
                 Catch ex1 As InvalidCastException
+                Catch ex2 As ArgumentException
                 End Try
             End If
 
@@ -374,7 +377,11 @@ Partial Module ModMT500Protocol
                 'Device disabled ->1,
                 'Invalid Command ->2,
                 'Device not responding -Special Condition.
-                ErrorCode = CInt(Mid(strPart1, Len(strPart1), 1))
+                Try
+                    ErrorCode = CInt(Mid(strPart1, Len(strPart1), 1))
+                Catch ex1 As InvalidCastException
+                Catch ex2 As ArgumentException
+                End Try
 
             End If
 
@@ -434,7 +441,11 @@ Partial Module ModMT500Protocol
                 strGainFactor_Value2 = ConvertHexToSingle(SwapString(Mid(strPart1, 10, 8)))
 
             Else
-                ErrorCode = CInt(Mid(strPart1, Len(strPart1), 1))
+                Try
+                    ErrorCode = CInt(Mid(strPart1, Len(strPart1), 1))
+                Catch ex1 As InvalidCastException
+                Catch ex2 As ArgumentException
+                End Try
             End If
 
             ComPort.DiscardInBuffer()
@@ -490,7 +501,11 @@ Partial Module ModMT500Protocol
                 strGainFactor_Value3 = ConvertHexToSingle(SwapString(Mid(strPart1, 10, 8)))
 
             Else
-                ErrorCode = CInt(Mid(strPart1, Len(strPart1), 1))
+                Try
+                    ErrorCode = CInt(Mid(strPart1, Len(strPart1), 1))
+                Catch ex1 As InvalidCastException
+                Catch ex2 As ArgumentException
+                End Try
             End If
 
             ComPort.DiscardInBuffer()
@@ -526,8 +541,9 @@ Partial Module ModMT500Protocol
         ii = HexString(strData)
         strchksum = Mid(Hex(CInt(totstrvalue + 3)), 2, 2)
 
-        ' strPart1 and ErrorCode are not cleared in this read before sending.
+        ' strPart1 and ErrorCode are cleared in this read before sending.
         strcmd = STX & strData & ETX & strchksum & Chr(0)
+        strPart1 = "" : ErrorCode = 0
 
         Try
             ComPort.DiscardInBuffer()
@@ -547,7 +563,11 @@ Partial Module ModMT500Protocol
                 strGainFactor_Value4 = ConvertHexToSingle(SwapString(Mid(strPart1, 10, 8)))
 
             Else
-                ErrorCode = CInt(Mid(strPart1, Len(strPart1), 1))
+                Try
+                    ErrorCode = CInt(Mid(strPart1, Len(strPart1), 1))
+                Catch ex1 As InvalidCastException
+                Catch ex2 As ArgumentException
+                End Try
             End If
 
             ComPort.DiscardInBuffer()
