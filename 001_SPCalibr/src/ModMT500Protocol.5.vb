@@ -45,10 +45,13 @@ Partial Module ModMT500Protocol
 				matrix_5 = Mid(strPart1, 6, 4) 
 				strGainFactor_Value5 = CStr(ConvertHexToSingle(CStr(SwapString(Mid(strPart1, 10, 8)))))
 			Else
-				' The last character of the reply is converted to the integer error code. A
-				' non-digit throws InvalidCastException and an empty reply throws
-				' ArgumentException, and neither is caught here.
-				ErrorCode = Mid(strPart1, Len(strPart1), 1)
+				' The last character of the reply is converted to the integer error code. If it
+				' is not a digit, or the reply is empty, ErrorCode keeps its previous value.
+				Try
+					ErrorCode = Mid(strPart1, Len(strPart1), 1)
+				Catch ex As InvalidCastException
+				Catch ex As ArgumentException
+				End Try
 			End If
 			
 			' Discarding after the read keeps leftovers of this reply away from the next request.
@@ -379,7 +382,8 @@ Partial Module ModMT500Protocol
 		' behind.
 		ErrorCode = 0
 		Try 
-			' Unlike the other reads, the input buffer is not cleared before this write.
+			' As in the other reads, the input buffer is cleared before this write.
+			ComPort.DiscardInBuffer()
 			ComPort.Write(strcmd.ToCharArray(), 0, strcmd.Length)
 			If Model = "Others" Then
 				' Both model branches wait 500 ms before reading.
@@ -390,11 +394,11 @@ Partial Module ModMT500Protocol
 				strPart1 = ComPort.ReadLine
 			End If
 			If CheckMeterReceivedData(strPart1) = True Then
-				strLamda1_Dev1 = ""
+				If strAdd = PyroAdd1 Then strLamda1_Dev1 = ""
 				
 				' strAdd is compared after the hex conversion and padding, so PyroAdd1 and
 				' PyroAdd2 must be held in that same two-digit form. An address matching neither
-				' stores nothing, yet strLamda1_Dev1 has already been cleared.
+				' stores nothing.
 				Select Case strAdd
 					Case PyroAdd1
 						strLamda1_Dev1 = Mid(strPart1, 6, 8)
@@ -404,7 +408,11 @@ Partial Module ModMT500Protocol
 				End Select
 				
 			Else
-				ErrorCode = Mid(strPart1, Len(strPart1), 1)
+				Try
+					ErrorCode = Mid(strPart1, Len(strPart1), 1)
+				Catch ex As InvalidCastException
+				Catch ex As ArgumentException
+				End Try
 			End If
 			
 			ComPort.DiscardInBuffer()
