@@ -95,9 +95,9 @@ Partial Module ModMT500Protocol
                     Case PyroAdd1
                         strCalibS_Coeff_1 = Mid(strPart1, 6, 8)
                     Case PyroAdd2
-                        ' For the second device the value is taken from the third dword position
-                        ' (characters 22 to 29).
-                        strCalibS_Coeff_1 = Mid(strPart1, 22, 8)
+                        ' For the second device the value is taken from the first dword position
+                        ' (characters 6 to 13).
+                        strCalibS_Coeff_1 = Mid(strPart1, 6, 8)
                 End Select
             Else
                 ErrorCode = Mid(strPart1, Len(strPart1), 1) 'Error Code from device
@@ -142,7 +142,7 @@ Partial Module ModMT500Protocol
                     Case PyroAdd1
                         strCalibS_Coeff_2 = Mid(strPart1, 6, 8)
                     Case PyroAdd2
-                        strCalibS_Coeff_2 = Mid(strPart1, 22, 8)
+                        strCalibS_Coeff_2 = Mid(strPart1, 6, 8)
                 End Select
             Else
                 ErrorCode = Mid(strPart1, Len(strPart1), 1) 'Error Code from device
