@@ -187,8 +187,7 @@ Partial Module ModMT500Protocol
     Public Sub Read_Segment15_TwoWire(ByVal strAdd As String, ByVal ComPort As SerialPort, ByVal frmName As Form)
         strRecdValue = ""
         strPart1 = "" : strPart2 = "" : strPart3 = ""
-        ' ExcaptionCd is not cleared here, so unless an exception sets it, it keeps the value from
-        ' an earlier call.
+        ExcaptionCd = 0
         strAdd = ConvertDecimalToHexadecimal(CInt(strAdd))
         If Len(strAdd) = 1 Then strAdd = "0" & strAdd
 
@@ -260,6 +259,7 @@ Partial Module ModMT500Protocol
         ' Zeroed first, so a failed or unmatched reply leaves 0 rather than an earlier device's
         ' value.
         strHghTemp = 0
+        ExcaptionCd = 0
 
         Try
             ComPort.DiscardInBuffer()
@@ -302,6 +302,7 @@ Partial Module ModMT500Protocol
         strAdd = ConvertDecimalToHexadecimal(CInt(strAdd))
         If Len(strAdd) = 1 Then strAdd = "0" & strAdd
 
+        ExcaptionCd = 0
         strData = strAdd & "RD113201"
         strPartSensor = HexString(strData)
         strChksum = Mid(Hex(totstrvalue + 3), 2, 2)
@@ -321,9 +322,9 @@ Partial Module ModMT500Protocol
                     Case PyroAdd1
                         strResetRecord = ConvertHexadecimalToDecimal(Mid(strPart1, 6, 8))
                     Case PyroAdd2
-                        ' The second device's record is read as 13 characters from position 6,
-                        ' unlike the 8 used for the first device.
-                        strResetRecord = ConvertHexadecimalToDecimal(Mid(strPart1, 6, 13))
+                        ' The second device's record is read as 8 characters from position 6,
+                        ' the same as for the first device.
+                        strResetRecord = ConvertHexadecimalToDecimal(Mid(strPart1, 6, 8))
                 End Select
             Else
                 ErrorCode = Mid(strPart1, Len(strPart1), 1)
