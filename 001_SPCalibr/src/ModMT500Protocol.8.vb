@@ -147,6 +147,7 @@ Partial Module ModMT500Protocol
 
         strchksum = Mid(Hex(CInt(totstrvalue + 3)), 2, 2)
         strcmd = Chr(&H2) + strData + Chr(&H3) + strchksum + Chr(&H0)
+        ErrorCode = 0
         Try
             ComPort.DiscardInBuffer()
             ComPort.DiscardOutBuffer()
@@ -165,9 +166,8 @@ Partial Module ModMT500Protocol
                         TA_Min_Dev2 = TA_min
                 End Select
             Else
-                ' Unlike the other routines, this takes the second-to-last reply character and
-                ' stores it in ErrCd. ErrorCode is not cleared or set here.
-                ErrCd = Mid(strPart1, Len(strPart1) - 1, 1)
+                ' The last character of the reply is taken as the error code.
+                ErrorCode = Mid(strPart1, Len(strPart1), 1)
             End If
             ComPort.DiscardInBuffer()
             ComPort.DiscardOutBuffer()
