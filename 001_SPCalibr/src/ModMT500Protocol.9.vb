@@ -369,7 +369,7 @@ Partial Module ModMT500Protocol
             If CheckAcknowledgement(strPart1) = True Then
                 Select Case OldAddress
                     Case PyroAdd1
-                        Emiss_Dev1 = Emiss
+                        EmissSlope_Dev1 = Emiss
                 End Select
             Else
                 Try
