@@ -615,6 +615,10 @@ skip:
             ExcaptionCd = 2
         Catch ex3 As TimeoutException
             ExcaptionCd = 3
+        Catch ex4 As IO.IOException
+            ExcaptionCd = 1
+        Catch ex5 As ArgumentException
+            ExcaptionCd = 1
         Finally
         End Try
     End Sub
