@@ -32,6 +32,7 @@ Public Class frmPyroAddress
     ''' Closing this form closes the port and ends the whole application.
     ''' </summary>
     Private Sub frmPyroAddress_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        keepLoopAlive = False
         Call Disconnect_ComPort()
         Application.Exit()
     End Sub
@@ -112,13 +113,14 @@ Public Class frmPyroAddress
                 ExcaptionCd = 3
 
             End Try
-            DisplayExcaptionMsg()
-            ' The scan runs only if the port setup left ExcaptionCd at 0.
-            If ExcaptionCd = 0 Then
+            If port1.IsOpen OrElse ExcaptionCd <> 0 Then DisplayExcaptionMsg()
+            ' The scan runs only if the port opened and its setup left ExcaptionCd at 0.
+            If ExcaptionCd = 0 AndAlso port1.IsOpen Then
                 PosScanning = "01"
                 DeviceConnected = False
 
                 keepLoopAlive = True
+                btnConnect.Enabled = False
                 ' Addresses are tried in order from 1 to 255, and the loop stops at the first one
                 ' that sets DeviceConnected. With two devices on the line, only the lower address
                 ' would be found.
@@ -129,6 +131,7 @@ Public Class frmPyroAddress
                     ' DoEvents lets the status text repaint during the blocking scan. It also lets
                     ' other button clicks run before the scan finishes.
                     System.Windows.Forms.Application.DoEvents()
+                    If keepLoopAlive = False Then Exit Sub
                     _StatusBar1_Panel1.Text = "Please Wait..........Connecting device with address number: " & scanAddress
 
                     ' The helper sets DeviceConnected and GlobalLineAddress when a device answers
@@ -161,6 +164,7 @@ Public Class frmPyroAddress
 
                 ElseIf DeviceConnected = False Then
                     _StatusBar1_Panel1.Text = ""
+                    btnConnect.Enabled = True
                     MessageBox.Show("Communication with device failed." & vbCrLf & " May be wrong port or multiple device connected.", SWVersion)
                 End If
             End If ' EXCEPTION Condition
@@ -189,7 +193,7 @@ Public Class frmPyroAddress
                 Call displayErrorMessage_Calibr_SiIngas(ErrorCode)
                 If ErrorCode = 0 Then
                     Call RemoveSpace(strSModelNumber_Dev1)
-                    If Mid(strStringWithoutSpace, 1, 3) = "PELNELIN" Then
+                    If Mid(strStringWithoutSpace, 1, 8) = "PELNELIN" Then
                         txtModelNo.Text = strStringWithoutSpace
                     Else
                         txtModelNo.Text = "PELNELIN" & " " & strStringWithoutSpace

@@ -239,7 +239,7 @@ Public Class frmSPCalibr_rev1
                         displayErrorMessage_Calibr_SiIngas(ErrorCode)
                         If (ErrorCode = 0) Then
                             RemoveSpace(strSModelNumber_Dev1)
-                            If (Mid(strStringWithoutSpace, 1, 3) = "PELNELIN") Then
+                            If (Mid(strStringWithoutSpace, 1, 8) = "PELNELIN") Then
                                 txtModelNo.Text = strStringWithoutSpace
                             Else
                                 txtModelNo.Text = "PELNELIN " + strStringWithoutSpace
