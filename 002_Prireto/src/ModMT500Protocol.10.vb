@@ -289,6 +289,7 @@ Partial Module ModMT500Protocol
     ''' untouched.
     ''' </summary>
     Public Sub WriteSegment23_Hysteresis(ByVal strAdd As String, ByVal strData As String, ByVal ComPort As SerialPort)
+        Dim HystValue As String = strData
         strItem1 = Hex(strData)
         If (Len(strItem1) = 1) Then
             strItem1 = "000" & strItem1
@@ -299,6 +300,7 @@ Partial Module ModMT500Protocol
         Else
             strItem1 = strItem1
         End If
+        OldAddress = strAdd
         strAdd = ConvertDecimalToHexadecimal(CInt(strAdd))
         If (Len(strAdd) = 1) Then
             strAdd = "0" & strAdd
@@ -312,6 +314,7 @@ Partial Module ModMT500Protocol
         strchksum = Mid(Hex(CInt(CDbl(totstrvalue) + 3)), 2, 2)
         strcmd = New String(Chr(&H2) & strData & Chr(&H3) & strchksum) + Chr(0)
         ErrorCode = 0
+        ExcaptionCd = 0
         strPart1 = ""
         Try
             ComPort.DiscardInBuffer()
@@ -326,10 +329,17 @@ Partial Module ModMT500Protocol
                 strPart1 = ComPort.ReadLine()
             End If
             If (CheckAcknowledgement(strPart1)) Then
-                ' The value is stored for Dev1 whatever the address.
-                Hystersis_Dev1 = strData
+                ' The value is stored only when the address matches Dev1.
+                Select Case OldAddress
+                    Case PyroAdd1
+                        Hystersis_Dev1 = HystValue
+                End Select
             Else
-                ErrorCode = CInt(Mid(strPart1, Len(strPart1), 1))
+                Try
+                    ErrorCode = CInt(Mid(strPart1, Len(strPart1), 1))
+                Catch InvalidCastEx As InvalidCastException
+                Catch ArgumentEx As ArgumentException
+                End Try
             End If
             ComPort.DiscardInBuffer()
             ComPort.DiscardOutBuffer()
