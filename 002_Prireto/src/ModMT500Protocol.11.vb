@@ -83,14 +83,13 @@ Partial Module ModMT500Protocol
 
             Else
                 Try
-                    ' The refusal code is the reply's last character. A non-digit leaves ErrorCode
-                    ' at 0, and an empty reply makes Mid throw ArgumentException; both are
-                    ' ignored.
+                    ' The refusal code is the reply's last character. A non-digit, or an empty
+                    ' reply that makes Mid throw ArgumentException, sets ErrorCode to -1.
                     ErrorCode = CInt(Mid(strPart1, Len(strPart1), 1))
                 Catch ie As InvalidCastException
-
+                    ErrorCode = -1
                 Catch pe As ArgumentException
-
+                    ErrorCode = -1
                 End Try
             End If
             ' Drops late bytes so they do not reach the next command.
@@ -122,13 +121,16 @@ Partial Module ModMT500Protocol
 
         If (cmbPPStartType.SelectedIndex = 0) Then
             ' Hex of the text "0000" is "0", which is padded below to "0000", so indexes 0-2 send
-            ' 0000-0002. Any other index, including -1, leaves temphex empty, and no value digits
-            ' are sent.
+            ' 0000-0002. Any other index, including -1, sends nothing and sets ErrorCode to -1.
             temphex = Hex("0000")
         ElseIf (cmbPPStartType.SelectedIndex = 1) Then
             temphex = Hex("0001")
         ElseIf (cmbPPStartType.SelectedIndex = 2) Then
             temphex = Hex("0002")
+        Else
+            ErrorCode = -1
+            ExcaptionCd = 0
+            Exit Sub
         End If
 
         If Len(temphex) = 1 Then
@@ -201,11 +203,15 @@ Partial Module ModMT500Protocol
         Dim temphex As String = ""
 
 
-        ' Index 0 or 1 sends 0000 or 0001. Any other index leaves temphex empty.
+        ' Index 0 or 1 sends 0000 or 0001. Any other index sends nothing and sets ErrorCode to -1.
         If cmbPPHolder.SelectedIndex = 0 Then
             temphex = Hex("0000")
         ElseIf cmbPPHolder.SelectedIndex = 1 Then
             temphex = Hex("0001")
+        Else
+            ErrorCode = -1
+            ExcaptionCd = 0
+            Exit Sub
         End If
 
         If Len(temphex) = 1 Then
@@ -538,12 +544,12 @@ Partial Module ModMT500Protocol
                 ' what gets stored.
                 strGainFactor_Value1 = strData
             Else
-                ' From here on a failed parse is skipped, so DisplayErrorMsg receives ErrCd's
-                ' previous value. The handler stays active to the end of the Sub.
+                ' From here on a failed parse is skipped, and no message is shown for it. The
+                ' handler stays active to the end of the Sub.
                 On Error Resume Next
                 ' This reads the code from the second-to-last character, not the last.
                 ErrCd = CInt(Mid(strPart1, Len(strPart1) - 1, 1))
-                DisplayErrorMsg(ErrCd)
+                If Err.Number = 0 Then DisplayErrorMsg(ErrCd)
             End If
         Else
             If CheckAcknowledgement(strPart1) = True Then
