@@ -42,17 +42,21 @@ Partial Module ModMT500Protocol
             If Len(strPart1) < 6 Then
                 System.Threading.Thread.Sleep(5)
                 strPart3 = ComPort.ReadExisting()
+            Else
+                strPart3 = ""
             End If
             strPart1 = strPart1 + strPart3
             If CheckAcknowledgement(CStr(strPart1)) Then
                 strGainFactor_Value2 = strData
             Else
-                ' On Error Resume Next stays active to the end of the Sub. If the character is not
-                ' a digit, CInt fails silently and the previous ErrCd is displayed.
+                ' On Error Resume Next covers only the conversion below. If the character is not
+                ' a digit, CInt fails silently and no error code is displayed.
                 On Error Resume Next
                 ' The error digit is the second-to-last character of the combined reply.
                 ErrCd = CInt(Mid(strPart1, Len(strPart1) - 1, 1))
-                DisplayErrorMsg(CStr(ErrCd))
+                Dim blnCodeRead As Boolean = (Err.Number = 0)
+                On Error GoTo 0
+                If blnCodeRead Then DisplayErrorMsg(CStr(ErrCd))
             End If
         Else
             If CheckAcknowledgement(CStr(strValue)) Then
@@ -180,6 +184,8 @@ Partial Module ModMT500Protocol
             If Len(strPart1) < 6 Then
                 System.Threading.Thread.Sleep(10)
                 strPart3 = ComPort.ReadExisting()
+            Else
+                strPart3 = ""
             End If
             strPart1 = strPart1 + strPart3
             If CheckAcknowledgement(CStr(strPart1)) Then
@@ -238,8 +244,10 @@ Partial Module ModMT500Protocol
                     Case Else
                 End Select
             Else
-                ErrCd = CInt(Mid(strPart1, Len(strPart1) - 1, 1))
-                DisplayErrorMsg(CStr(ErrCd))
+                If Len(strPart1) > 1 Then
+                    ErrCd = CInt(Mid(strPart1, Len(strPart1) - 1, 1))
+                    DisplayErrorMsg(CStr(ErrCd))
+                End If
             End If
         Else
             If CheckAcknowledgement(CStr(strValue)) Then
@@ -314,8 +322,10 @@ Partial Module ModMT500Protocol
 
                 End Select
             Else
-                ErrCd = CInt(Mid(strPart1, Len(strPart1) - 1, 1))
-                DisplayErrorMsg(CStr(ErrCd))
+                If Len(strPart1) > 1 Then
+                    ErrCd = CInt(Mid(strPart1, Len(strPart1) - 1, 1))
+                    DisplayErrorMsg(CStr(ErrCd))
+                End If
             End If
         Else
             If CheckAcknowledgement(CStr(strValue)) Then
@@ -399,7 +409,7 @@ Partial Module ModMT500Protocol
                         strOutput_mA_4 = cmbOutput.Text
                 End Select
             Else
-                ErrorCode = CInt(Mid(strPart1, Len(strPart1), 1))
+                ErrorCode = CInt(Mid(strValue, Len(strValue), 1))
 
             End If
             ' Clearing both buffers after the reply drops trailing bytes, so they cannot be read
@@ -467,7 +477,7 @@ Partial Module ModMT500Protocol
                         Comm_Dev4 = cmbOutput.Text
                 End Select
             Else
-                ErrorCode = CInt(Mid(strPart1, Len(strPart1), 1))
+                ErrorCode = CInt(Mid(strValue, Len(strValue), 1))
 
             End If
             ComPort.DiscardInBuffer()
