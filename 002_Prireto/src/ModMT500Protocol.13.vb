@@ -78,8 +78,8 @@ Partial Module ModMT500Protocol
             If Len(strPart1) < 6 Then
                 Threading.Thread.Sleep(5)
                 strPart3 = ComPort.ReadExisting()
+                strPart1 = strPart1 + strPart3
             End If
-            strPart1 = strPart1 + strPart3
             strRecCheckAck = CheckAcknowledgement(strPart1)
 
             If strRecCheckAck = True Then
@@ -94,7 +94,7 @@ Partial Module ModMT500Protocol
                 End Select
             Else
                 ' In this reply the device's error code is the second-to-last character.
-                ErrCd = Mid(strPart1, Len(strPart1) - 1, 1)
+                ErrCd = Mid(strPart1, Math.Max(Len(strPart1) - 1, 1), 1)
                 DisplayErrorMsg(ErrCd)
             End If
         Else
@@ -183,8 +183,8 @@ Partial Module ModMT500Protocol
             If Len(strPart1) < 6 Then
                 Threading.Thread.Sleep(5)
                 strPart3 = ComPort.ReadExisting()
+                strPart1 = strPart1 + strPart3
             End If
-            strPart1 = strPart1 + strPart3
             strRecCheckAck = CheckAcknowledgement(strPart1)
 
             If strRecCheckAck = True Then
@@ -196,7 +196,7 @@ Partial Module ModMT500Protocol
                         'Do nothing
                 End Select
             Else
-                ErrCd = Mid(strPart1, Len(strPart1) - 1, 1)
+                ErrCd = Mid(strPart1, Math.Max(Len(strPart1) - 1, 1), 1)
                 DisplayErrorMsg(ErrCd)
             End If
         Else
@@ -299,10 +299,10 @@ Partial Module ModMT500Protocol
         strACK = 6
         strNAK = 15
 
-        ' A reply starting with STX returns True. Every other reply returns False.
+        ' A reply starting with STX returns True when ETX is third from the end. Every other
+        ' reply returns False.
         If (Mid(strRecdStr, 1, 1) = Chr(2)) Then
-            CheckRecdString = (Mid(strRecdStr, (Len(strRecdStr) - 3), 1) = Chr(3))
-            CheckRecdString = True
+            CheckRecdString = (Mid(strRecdStr, (Len(strRecdStr) - 2), 1) = Chr(3))
         ElseIf (Mid(strRecdStr, 1, 1) = Chr(15)) Then
             Exit Function
         Else
@@ -381,11 +381,11 @@ Partial Module ModMT500Protocol
         Do
             RevNumber = CDbl(SixValue / 16)
 
-            Dcpoint = InStr(RevNumber, ".")
+            Dcpoint = InStr(RevNumber.ToString(System.Globalization.CultureInfo.InvariantCulture), ".")
             If Dcpoint > 0 Then
-                ' Cutting the quotient's text at the decimal point gives integer division. For
-                ' 300: 300 / 16 = 18.75 becomes 18, and the remainder 12 becomes "C".
-                RevNumber = LSet(RevNumber, Dcpoint - 1)
+                ' Dropping the quotient's fraction gives integer division. For 300: 300 / 16 =
+                ' 18.75 becomes 18, and the remainder 12 becomes "C".
+                RevNumber = Fix(RevNumber)
             End If
 
             CovNumber = CInt(SixValue Mod 16)
@@ -402,7 +402,7 @@ Partial Module ModMT500Protocol
             OutputVal = OutputVal & CovAlphaNo(i)
         Next
 
-        CovNoToStr = CInt(OutputVal)
+        CovNoToStr = OutputVal
 
         SixValue = 0
         RevNumber = 0
