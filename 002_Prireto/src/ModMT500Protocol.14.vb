@@ -10,6 +10,7 @@ Partial Module ModMT500Protocol
         StTime3 = ""
         StTime4 = ""
         StTime5 = ""
+        StopTime = ""
         ' Any failure, such as an empty list, moves on to the next statement and leaves the labels
         ' as set so far.
         On Error Resume Next
@@ -60,6 +61,7 @@ Partial Module ModMT500Protocol
     Public Function AbstractComma(ByVal Input As String) As Object
         On Error Resume Next
         sInputLine = Input
+        PartII = ""
 
         FirstComma = InStr(sInputLine, ",") 'To search for position of FirstComma in text
 
