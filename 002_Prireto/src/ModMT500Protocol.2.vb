@@ -143,7 +143,7 @@ Partial Module ModMT500Protocol
     Public Sub WriteDataToFile_OneDevice()
         On Error Resume Next
         If Len(Module1.FileName) > 0 Then
-            If Len(Module1.FileName) > 0 Then
+            If File.Exists(Module1.FileName) Then
                 fs = New FileStream(Module1.FileName, FileMode.Open, FileAccess.ReadWrite)
                 fw = New StreamWriter(fs)
             Else
@@ -164,7 +164,7 @@ Partial Module ModMT500Protocol
     Public Sub WriteDataToFile_TwoDevice()
         On Error Resume Next
         If Len(Module1.FileName) > 0 Then
-            If Len(Module1.FileName) > 0 Then
+            If File.Exists(Module1.FileName) Then
                 fs = New FileStream(Module1.FileName, FileMode.Open, FileAccess.ReadWrite)
                 fw = New StreamWriter(fs)
             Else
@@ -182,7 +182,7 @@ Partial Module ModMT500Protocol
     Public Sub WriteDataToFile_ThreeDevice()
         On Error Resume Next
         If Len(Module1.FileName) > 0 Then
-            If Len(Module1.FileName) > 0 Then
+            If File.Exists(Module1.FileName) Then
                 fs = New FileStream(Module1.FileName, FileMode.Open, FileAccess.ReadWrite)
                 fw = New StreamWriter(fs)
             Else
