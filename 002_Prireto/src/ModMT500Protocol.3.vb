@@ -205,6 +205,7 @@ Partial Module ModMT500Protocol
         Catch exp As TimeoutException
             ExcaptionCd = 3
         Catch ex As System.IO.IOException
+            ExcaptionCd = 3
         End Try
 
         '---------------------End for Pyro------------------------------------------------
