@@ -8,10 +8,13 @@ Partial Module ModMT500Protocol
     Public Sub Read_Segment0(ByVal strAdd As String, ByVal ComPort As IO.Ports.SerialPort)
         Dim tempString As String = ""
         Dim tmp_TempPyI As String = ""
-        ' Only the internal temperature is cleared before a read, so after a failed poll it is
-        ' empty while the other fields keep their old values.
-        PyroIntTemp_Dev1 = ""
-        PyroIntTemp_Dev2 = ""
+        ' Only the polled device's internal temperature is cleared before a read, so after a failed
+        ' poll it is empty while the other fields keep their old values.
+        If strAdd = PyroAdd1 Then
+            PyroIntTemp_Dev1 = ""
+        ElseIf strAdd = PyroAdd2 Then
+            PyroIntTemp_Dev2 = ""
+        End If
         ' OldAddress keeps the decimal address because strAdd is overwritten below. The reply is
         ' stored only when it matches PyroAdd1 or PyroAdd2, and PyroAdd1 is checked first.
         OldAddress = strAdd
@@ -101,7 +104,7 @@ Partial Module ModMT500Protocol
         Catch ex As TimeoutException
             ExcaptionCd = 3
         Catch ex As IO.IOException
-
+            ExcaptionCd = 3
         End Try
     End Sub
     ''' <summary>
