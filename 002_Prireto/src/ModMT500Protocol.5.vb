@@ -127,7 +127,7 @@ Partial Module ModMT500Protocol
     End Sub
     ''' <summary>
     ''' Reads segment 4 and stores two fields, each divided by 1000, in Emiss_Dev1 and
-    ''' EmissSlope_Dev1.
+    ''' EmissSlope_Dev1, or Emiss_Dev2 and EmissSlope_Dev2 for PyroAdd2.
     ''' </summary>
     Sub Read_Segment4(ByVal strAdd As String, ByVal ComPort As SerialPort)
         Dim receiveddata As String = ""
@@ -160,8 +160,8 @@ Partial Module ModMT500Protocol
                         Emiss_Dev1 = ConvertHexadecimalToDecimal(Mid(strPart1, 6, 4)) / 1000
                         EmissSlope_Dev1 = ConvertHexadecimalToDecimal(Mid(strPart1, 10, 4)) / 1000
                     Case PyroAdd2
-                        Emiss_Dev1 = ConvertHexadecimalToDecimal(Mid(strPart1, 6, 4)) / 1000
-                        EmissSlope_Dev1 = ConvertHexadecimalToDecimal(Mid(strPart1, 10, 4)) / 1000
+                        Emiss_Dev2 = ConvertHexadecimalToDecimal(Mid(strPart1, 6, 4)) / 1000
+                        EmissSlope_Dev2 = ConvertHexadecimalToDecimal(Mid(strPart1, 10, 4)) / 1000
                 End Select
             Else
                 Try
@@ -231,9 +231,11 @@ Partial Module ModMT500Protocol
                 Signal_Gainfact = ConvertHexadecimalToDecimal(Mid(strPart1, 6, 4))
             Else
                 ' ReadExisting keeps any line terminator, so the second-to-last character is used
-                ' as the error code. A reply under two characters makes Mid throw
-                ' ArgumentException, which is not caught here.
-                DisplayErrorMsg(Mid$(strPart1, Len(strPart1) - 1, 1))
+                ' as the error code. A reply under two characters carries no code and is not
+                ' shown.
+                If Len(strPart1) > 1 Then
+                    DisplayErrorMsg(Mid$(strPart1, Len(strPart1) - 1, 1))
+                End If
             End If
         Else
             If CheckMeterReceivedData(receiveddata) = True Then
