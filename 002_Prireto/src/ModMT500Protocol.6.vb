@@ -122,7 +122,7 @@ Partial Module ModMT500Protocol
             System.Threading.Thread.Sleep(10)
             strPart2 = ComPort.ReadExisting()
             strPart1 = strPart1 + strPart2
-            If Len(strPart1) < 32 Then
+            If Len(strPart1) < 64 Then
                 System.Threading.Thread.Sleep(10)
                 strPart3 = ComPort.ReadExisting()
             End If
@@ -138,7 +138,7 @@ Partial Module ModMT500Protocol
             Else
                 ' Here the error code is the second-to-last character, whereas Read_Segment9 takes
                 ' the last one.
-                DisplayErrorMsg(Mid(strPart1, Len(strPart1) - 1, 1))
+                If Len(strPart1) > 1 Then DisplayErrorMsg(Mid(strPart1, Len(strPart1) - 1, 1))
             End If
         Else
 
@@ -208,7 +208,7 @@ Partial Module ModMT500Protocol
                 ' call.
                 ErrString = strPart1
                 WriteErrorDataToFile()
-                DisplayErrorMsg(Mid(strPart1, Len(strPart1) - 1, 1))
+                If Len(strPart1) > 1 Then DisplayErrorMsg(Mid(strPart1, Len(strPart1) - 1, 1))
             End If
 
         Else
@@ -389,6 +389,7 @@ Partial Module ModMT500Protocol
         strPart1 = ""
         strPart2 = ""
         strPart3 = ""
+        OldAddress = strAdd
         strAdd = ConvertDecimalToHexadecimal(strAdd)
         If Len(strAdd) = 1 Then
             strAdd = "0" & strAdd
@@ -405,9 +406,8 @@ Partial Module ModMT500Protocol
             Thread.Sleep(200)
             strPart1 = ComPort.ReadLine()
             If CheckMeterReceivedData(strPart1) Then
-                ' Matches against the padded hex address, while Read_Segment9 matches on the
-                ' decimal form.
-                Select Case strAdd
+                ' Matches on the decimal form of the address, as Read_Segment9 does.
+                Select Case OldAddress
                     Case PyroAdd1
                         strLaserCntrl_1 = ConvertHexadecimalToDecimal(Mid(strPart1, 6, 4))
                         strOutput_mA_1 = ConvertHexadecimalToDecimal(Mid(strPart1, 10, 4))
@@ -427,7 +427,11 @@ Partial Module ModMT500Protocol
                 End Select
             Else
                 ' The error code here is the last character of the reply.
-                ErrorCode = CInt(Mid(strPart1, Len(strPart1), 1))
+                Try
+                    ErrorCode = CInt(Mid(strPart1, Len(strPart1), 1))
+                Catch InvalCast As InvalidCastException
+                Catch ArgEx As ArgumentException
+                End Try
             End If
             ComPort.DiscardInBuffer()
             ComPort.DiscardOutBuffer()
