@@ -86,7 +86,7 @@ Partial Module ModMT500Protocol
 
             Else
                 ' The error character passed on is the second-to-last character of the reply.
-                Call DisplayErrorMsg(Mid$(strPart1, Len(strPart1) - 1, 1))
+                Call DisplayErrorMsg(Mid$(strPart1, Math.Max(Len(strPart1) - 1, 1), 1))
             End If
         Else
             If CheckMeterReceivedData(strEO_Text) = True Then
@@ -167,7 +167,7 @@ Partial Module ModMT500Protocol
                 End Select
 
             Else
-                Call DisplayErrorMsg(Mid$(strPart1, Len(strPart1) - 1, 1))
+                Call DisplayErrorMsg(Mid$(strPart1, Math.Max(Len(strPart1) - 1, 1), 1))
             End If
         Else
             If CheckMeterReceivedData(strEO_Text) = True Then
@@ -232,7 +232,13 @@ Partial Module ModMT500Protocol
             Else
                 ' Here the error code is the last character of the reply, not the second-to-last
                 ' used by the polled reads.
-                ErrorCode = Mid$(strPart1, Len(strPart1), 1)
+                Try
+                    ErrorCode = Mid$(strPart1, Len(strPart1), 1)
+                Catch ex As InvalidCastException
+
+                Catch ex2 As ArgumentException
+
+                End Try
             End If
             ComPort.DiscardInBuffer()
             ComPort.DiscardOutBuffer()
@@ -274,10 +280,16 @@ Partial Module ModMT500Protocol
                     Case PyroAdd1
                         strResetRecord = ConvertHexadecimalToDecimal(Mid$(strPart1, 6, 8))
                     Case PyroAdd2
-                        strResetRecord = ConvertHexadecimalToDecimal(Mid$(strPart1, 6, 13))
+                        strResetRecord = ConvertHexadecimalToDecimal(Mid$(strPart1, 6, 8))
                 End Select
             Else
-                ErrorCode = Mid$(strPart1, Len(strPart1), 1)
+                Try
+                    ErrorCode = Mid$(strPart1, Len(strPart1), 1)
+                Catch ex As InvalidCastException
+
+                Catch ex2 As ArgumentException
+
+                End Try
             End If
             ComPort.DiscardInBuffer()
             ComPort.DiscardOutBuffer()
