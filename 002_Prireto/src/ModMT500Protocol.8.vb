@@ -74,6 +74,7 @@ Partial Module ModMT500Protocol
         Dim Data As String = SDataChar + Chr(0)
 
         ErrorCode = 0
+        ExcaptionCd = 0
         strPart1 = ""
         Try
             ' Clears stale bytes so the ReadLine below returns the reply to this frame and not
