@@ -240,6 +240,7 @@ Partial Module ModMT500Protocol
         chkSumData = HexString(strData)
         strswData = Mid(Hex(CInt(totstrvalue + 3)), 2, 2)
         DataArray = CType(Chr(STX) & strData & Chr(ETX) & strswData, Char()) & Chr(&H0)
+        ExcaptionCd = 0
         ErrorCode = 0
         strPart1 = ""
         Try
@@ -256,9 +257,13 @@ Partial Module ModMT500Protocol
                 ElseIf CDbl(strDeviceNo) = 2 Then : PyroAdd2 = strValue
                 End If
             Else
-                ' There is no inner handler here, so an empty reply's ArgumentException is not
-                ' caught below and propagates to the caller.
-                ErrorCode = Mid$(strPart1, Len(strPart1), 1)
+                ' An empty reply's ArgumentException and a non-numeric last character's
+                ' InvalidCastException are swallowed, leaving ErrorCode at 0.
+                Try
+                    ErrorCode = Mid$(strPart1, Len(strPart1), 1)
+                Catch exp4 As InvalidCastException
+                Catch exp5 As ArgumentException
+                End Try
             End If
             ComPort.DiscardInBuffer()
             ComPort.DiscardOutBuffer()
@@ -323,6 +328,7 @@ Partial Module ModMT500Protocol
         Catch exp2 As InvalidOperationException
             ExcaptionCd = 2
         Catch exp3 As TimeoutException
+            ExcaptionCd = 3
         End Try
 
     End Sub
