@@ -277,7 +277,7 @@ Module Module1
         For Count = 1 To StrLength
             ' Each code goes through its hex text and CheckSum, which turns the two hex digits
             ' back into the byte value.
-            sThisHexChar = Hex(Asc(Mid(EvalString, Count, 1)))
+            sThisHexChar = Hex(Asc(Mid(EvalString, Count, 1))).PadLeft(2, "0"c)
             FinalString = FinalString & " " & Hex(Asc(Mid(EvalString, Count, 1)))
             totstrvalue = totstrvalue + CheckSum(sThisHexChar)
 
