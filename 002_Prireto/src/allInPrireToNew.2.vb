@@ -74,7 +74,7 @@ Partial Public Class allInPrireToNew
         ' list must be set before export. An empty list writes no rows.
         For j As Integer = 0 To list.Count - 1
 
-            m_CSVWriter.Write(list(j).X + "," + 100 & "n")
+            m_CSVWriter.Write(list(j).X & "," & list(j).Y & Environment.NewLine)
         Next
     End Sub
 
