@@ -110,9 +110,8 @@ Partial Public Class allInPrireToNew
         myPane.XAxis.Scale.FontSpec.Size = 7.5
         myPane.YAxis.Scale.FontSpec.Size = 8
 
-        ' Stack draws each curve on top of the values of the curves before it, so the red line
-        ' plots blue plus red, not red alone.
-        myPane.LineType = LineType.Stack
+        ' Normal plots each curve at its own values, without stacking.
+        myPane.LineType = LineType.Normal
         myPane.YAxis.MajorGrid.IsVisible = True
         myPane.YAxis.MinorGrid.IsVisible = True
         myPane.YAxis.MajorTic.IsOpposite = False
