@@ -222,9 +222,8 @@ Partial Public Class allInPrireToNew
             btn_close_recordview.Visible = True
             btn_close_recordview.BringToFront()
             btn_close_recordview.Location = New Point(800, 70)
-            ' RunWorkerAsync throws InvalidOperationException if BW_Graph is still busy from an
-            ' earlier file.
-            BW_Graph.RunWorkerAsync()
+            ' A worker still busy with an earlier file is not started again.
+            If BW_Graph.IsBusy <> True Then BW_Graph.RunWorkerAsync()
 
             ' Right after starting, IsBusy is normally True, so this usually pauses the UI thread
             ' for 100 ms.
@@ -286,7 +285,6 @@ Partial Public Class allInPrireToNew
                 _StatusbarText.Text = "No Data From Pyrometer. Most likely COM port has been removed, or is unavailable."
             Catch ex As Exception
                 _StatusbarText.Text = "No Data From Pyrometer. Most likely COM port has been removed, or is unavailable."
-                _StatusbarText.Text = ""
             End Try
 
 

@@ -209,7 +209,7 @@ Partial Public Class notnotTest
             TableLayoutPanel1.SendToBack()
             TabControl1.Visible = True : TabControl1.BringToFront()
             btn_close_recordview.Visible = True : btn_close_recordview.BringToFront()
-            BW_Graph.RunWorkerAsync()
+            If Not BW_Graph.IsBusy Then BW_Graph.RunWorkerAsync()
             If BW_Graph.IsBusy Then Thread.Sleep(100) Else flagopenfile = True : BW_Graph.RunWorkerAsync()
             flagopenfile = True
         End If
