@@ -13,7 +13,7 @@ Partial Public Class notnotTest
 
         ' Val reads only a leading number and returns 0 for text without one, so this comparison
         ' does not throw on the minimum box.
-        If Val(txtMax.Text) > Val(txtMin.Text) Then
+        If IsNumeric(txtMin.Text) AndAlso Val(txtMax.Text) > Val(txtMin.Text) Then
             myPane.YAxis.Scale.Min = CDbl(txtMin.Text)
             myPane.YAxis.Scale.Max = CDbl(txtMax.Text)
             ' The window is in seconds. For example, 2.5 minutes gives 150, and CInt rounds any
@@ -336,8 +336,8 @@ Partial Public Class notnotTest
                     objwriter.WriteLine(SerialNo_Array(2) & vbTab & pyrorange3)
 
                     ' With three devices there is one Date and Time pair, and temperature and
-                    ' emissivity are joined without a tab.
-                    objwriter.WriteLine("Date" & vbTab & "Time" & vbTab & DevName_Array(0) & " Temperature " & vbTab & " Emissivity" & vbTab & DevName_Array(1) & " Temperature" & " Emissivity" & vbTab & DevName_Array(2) & " Temperature" & " Emissivity")
+                    ' emissivity are separated by a tab.
+                    objwriter.WriteLine("Date" & vbTab & "Time" & vbTab & DevName_Array(0) & " Temperature " & vbTab & " Emissivity" & vbTab & DevName_Array(1) & " Temperature" & vbTab & " Emissivity" & vbTab & DevName_Array(2) & " Temperature" & vbTab & " Emissivity")
                     PrintChNo1 = "No. of Device" & vbTab & "3"
                     RecordFileHeading_Dev1 = SerialNo_Array(0) & vbTab & pyrorange1
                     RecordFileHeading_Dev2 = SerialNo_Array(1) & vbTab & pyrorange2
