@@ -87,19 +87,19 @@ Partial Public Class notnotTest
                 Dim TimeFormatDate As Object
                 cell = Nothing
                 ' Column A gets a date format; columns B and E get a time format.
-                TimeFormatDate = worksheet.range("a2", "a" & tmp_ds.Rows.Count)
+                TimeFormatDate = worksheet.range("a2", "a" & (tmp_ds.Rows.Count + 1))
                 TimeFormatDate.NumberFormat = "dd/MM/yyyy"
                 TimeFormatDate = Nothing
                 Dim TimeFormat As Object
-                TimeFormat = worksheet.range("b2", "b" & tmp_ds.Rows.Count)
+                TimeFormat = worksheet.range("b2", "b" & (tmp_ds.Rows.Count + 1))
                 TimeFormat.NumberFormat = "hh:mm:ss am/pm"
                 TimeFormat = Nothing
                 Dim TimeFormat1 As Object
-                TimeFormat1 = worksheet.range("e2", "e" & tmp_ds.Rows.Count)
+                TimeFormat1 = worksheet.range("e2", "e" & (tmp_ds.Rows.Count + 1))
                 TimeFormat1.NumberFormat = "hh:mm:ss am/pm"
                 TimeFormat1 = Nothing
                 Dim cellRange As Object
-                cellRange = worksheet.range("A2", rng & tmp_ds.Rows.Count)
+                cellRange = worksheet.range("A2", rng & (tmp_ds.Rows.Count + 1))
                 cellRange.Font.Name = "Microsoft Sans Serif"
                 cellRange.Font.Size = 9
                 cellRange.interior.color = RGB(240, 240, 240)
