@@ -185,9 +185,9 @@ Partial Public Class notnotTest
 
         myPane.XAxis.Scale.FontSpec.Size = 7.5F
         myPane.YAxis.Scale.FontSpec.Size = 8
-        ' Stack mode draws each curve on top of the previous curve's values, so the red line shows
-        ' its reading added to the blue one.
-        myPane.LineType = ZedGraph.LineType.Stack
+        ' Normal mode draws each curve at its own values, so the red line shows only its own
+        ' reading.
+        myPane.LineType = ZedGraph.LineType.Normal
         myPane.YAxis.MajorGrid.IsVisible = True
         myPane.YAxis.MinorGrid.IsVisible = True
 
@@ -282,8 +282,8 @@ Partial Public Class notnotTest
         OfflinePane.XAxis.Scale.MajorStep = 24
         OfflinePane.XAxis.Scale.MinorStep = 4
 
-        ' hh is 12-hour with no AM/PM marker, so times 12 hours apart get the same label.
-        OfflinePane.XAxis.Scale.Format = "hh:mm:ss"
+        ' HH is 24-hour, so times 12 hours apart get distinct labels.
+        OfflinePane.XAxis.Scale.Format = "HH:mm:ss"
 
         OfflinePane.XAxis.Scale.FontSpec.Size = 7.5F
         OfflinePane.YAxis.Scale.FontSpec.Size = 8
@@ -368,9 +368,9 @@ Partial Public Class notnotTest
         OfflinePane.XAxis.Scale.FontSpec.Size = 7.5F
         OfflinePane.YAxis.Scale.FontSpec.Size = 8
         OfflinePane.YAxis.Scale.MinAuto = False
-        ' With MaxAuto on, AxisChange recomputes the maximum from the data, so the txtMax value
-        ' assigned above does not hold on this chart.
-        OfflinePane.YAxis.Scale.MaxAuto = True
+        ' With MaxAuto off, AxisChange keeps the maximum, so the txtMax value
+        ' assigned above holds on this chart.
+        OfflinePane.YAxis.Scale.MaxAuto = False
         Me.zg_recordview.AxisChange()
     End Sub
 

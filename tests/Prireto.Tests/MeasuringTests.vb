@@ -161,6 +161,12 @@ Public Class MeasuringTests
             form.cmbDeviceList.SelectedIndex = 0
             Raise(form.cmbDeviceList, "OnSelectionChangeCommitted")
             Assert.Equal("445566", form.txt_srno.Text)
+            ' The second device's curve is drawn at its own readings, not stacked on the first's.
+            Dim pane = form.zg1.GraphPane
+            Assert.True(WaitFor(Function() pane.CurveList.Count = 2 AndAlso pane.CurveList(1).Points.Count > 0))
+            Dim drawn As New ZedGraph.ValueHandler(pane, False), baseValue, lowValue, highValue As Double
+            drawn.GetValues(pane.CurveList(1), 0, baseValue, lowValue, highValue)
+            Assert.Equal(pane.CurveList(1).Points(0).Y, highValue)
             Close(form)
         End Using
     End Sub
