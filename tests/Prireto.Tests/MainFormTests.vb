@@ -25,8 +25,8 @@ Public MustInherit Class MainFormTests
 
     ' Opens the form and connects it to dev at address 1 as a user does; waits for the serial number
     ' and for the connect worker to end, as the port serves one routine at a time.
-    Protected Shared Function Connect(dev As Device, serialNumber As Func(Of notnotTest, String)) As notnotTest
-        Dim form As New notnotTest()
+    Protected Shared Function Connect(dev As Device, serialNumber As Func(Of frmPrireto, String)) As frmPrireto
+        Dim form As New frmPrireto()
         form.Show()
         form.cmbComPort.SelectedItem = dev.PortName
         form.btn_Connect.PerformClick()
@@ -59,10 +59,10 @@ Public MustInherit Class MainFormTests
         Return ticker
     End Function
 
-    Protected Shared Sub Close(form As notnotTest)
+    Protected Shared Sub Close(form As frmPrireto)
         form.Timer1P450.Stop()
         ' The loops run while the form's BW1_start is set; the program ends them by exiting.
-        GetType(notnotTest).GetField("BW1_start", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, False)
+        GetType(frmPrireto).GetField("BW1_start", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, False)
         WaitFor(Function() Not (form.BW.IsBusy Or form.BW1.IsBusy Or form.BW1PGM.IsBusy Or form.BWP450.IsBusy Or form.BW1P450.IsBusy))
         form.Close()
         If sp.IsOpen Then sp.Close()
@@ -70,7 +70,7 @@ Public MustInherit Class MainFormTests
 
     ' A test that failed before closing its form leaves the form's workers using the port: close it.
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each form As notnotTest In Application.OpenForms.OfType(Of notnotTest).ToList()
+        For Each form As frmPrireto In Application.OpenForms.OfType(Of frmPrireto).ToList()
             Close(form)
         Next
     End Sub

@@ -8,7 +8,7 @@ Public Class MeasuringTests
     <Fact>
     Public Sub Start_FillsListsAndShowsFixedModelPanel()
         Using dev As New Device("prireto.txt", "/dev/ttyUSB61")
-            Dim form As New notnotTest()
+            Dim form As New frmPrireto()
             form.Show()
             Assert.Contains(dev.PortName, CType(form.cmbComPort.DataSource, String()))
             Assert.Equal(255, form.cmbAddress.Items.Count)
@@ -23,7 +23,7 @@ Public Class MeasuringTests
     <Fact>
     Public Sub Connect_ShowsDeviceAndRecordsModel()
         Using dev As New Device("prireto.txt", "/dev/ttyUSB62")
-            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
+            Dim form As frmPrireto = Connect(dev, Function(f) f.txt_srno.Text)
             Assert.Equal("445566", form.txt_srno.Text)
             Assert.Equal("12.03", form.txt_swver.Text)
             Assert.Equal("SIM FIX", modelName)
@@ -36,7 +36,7 @@ Public Class MeasuringTests
     <Fact>
     Public Sub Connect_NoPortOrNoDevice_ShowsTheProgramsMessage()
         Using dev As New Device("prireto.txt", "/dev/ttyUSB63")
-            Dim form As New notnotTest()
+            Dim form As New frmPrireto()
             form.Show()
             form.cmbComPort.SelectedIndex = -1
             form.btn_Connect.PerformClick()
@@ -53,7 +53,7 @@ Public Class MeasuringTests
     <Fact>
     Public Sub LiveTemperature_ShowsReadingsAndTrend()
         Using dev As New Device("prireto.txt", "/dev/ttyUSB64")
-            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
+            Dim form As frmPrireto = Connect(dev, Function(f) f.txt_srno.Text)
             Assert.True(WaitFor(Function() form.lblTemperature.Text = "1000" AndAlso form.txt_inttemp.Text = "35"))
             Assert.Equal("0.95", form.txt_CalEmiss.Text)
             ' Once a reading passes the first window's right edge, the window slides to hold it.
@@ -71,7 +71,7 @@ Public Class MeasuringTests
     <Fact>
     Public Sub Parameters_EmissivityWrittenAndReadBack()
         Using dev As New Device("prireto.txt", "/dev/ttyUSB65")
-            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
+            Dim form As frmPrireto = Connect(dev, Function(f) f.txt_srno.Text)
             form.txt_emiss.Value = 0.8D
             Raise(form.txt_emiss, "OnLostFocus")
             Assert.True(WaitFor(Function() form._StatusbarText.Text = "Write Sucessfully"))
@@ -86,7 +86,7 @@ Public Class MeasuringTests
     <Fact>
     Public Sub Parameters_PickerAutoWrittenAndReadingGoesOn()
         Using dev As New Device("prireto.txt", "/dev/ttyUSB59")
-            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
+            Dim form As frmPrireto = Connect(dev, Function(f) f.txt_srno.Text)
             form.cmbPicker1.SelectedIndex = 1
             Raise(form.cmbPicker1, "OnSelectionChangeCommitted")
             Assert.True(WaitFor(Function() form._StatusbarText.Text = "Write Sucessfully"))
@@ -100,7 +100,7 @@ Public Class MeasuringTests
     <Fact>
     Public Sub Parameters_SigmaOutOfRange_ShowsMessageAndKeepsValue()
         Using dev As New Device("prireto.txt", "/dev/ttyUSB66"), boxes As New Dialogs()
-            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
+            Dim form As frmPrireto = Connect(dev, Function(f) f.txt_srno.Text)
             form.txt_sigma.Text = "150"
             Raise(form.txt_sigma, "OnValidated")
             Assert.Contains("Sigma value should be within 0 to 99", boxes.Texts)
@@ -110,7 +110,7 @@ Public Class MeasuringTests
     End Sub
 
     ' Records a log of a few readings in folder through the Record panel's start and stop buttons.
-    Private Shared Function RecordLog(form As notnotTest, folder As String) As String
+    Private Shared Function RecordLog(form As frmPrireto, folder As String) As String
         form.txtSetTime.Text = "0"
         Using AnswerFileDialog(form.SaveFileDialog1, IO.Path.Combine(folder, "run.txt"))
             form.btn_StartRecord.PerformClick()
@@ -126,7 +126,7 @@ Public Class MeasuringTests
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "prireto-record-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         Using dev As New Device("prireto.txt", "/dev/ttyUSB67")
-            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
+            Dim form As frmPrireto = Connect(dev, Function(f) f.txt_srno.Text)
             Dim log As String = RecordLog(form, folder)
             Assert.Contains("1000" & ChrW(176) & "C", IO.File.ReadAllLines(log)(5))
             Close(form)
@@ -137,7 +137,7 @@ Public Class MeasuringTests
     <Fact>
     Public Sub SpotSize_OpensAndCloses()
         Using dev As New Device("prireto.txt", "/dev/ttyUSB68")
-            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
+            Dim form As frmPrireto = Connect(dev, Function(f) f.txt_srno.Text)
             form.SpotSizeCalculationToolStripMenuItem.PerformClick()
             Assert.True(form.grp_spotsize.Visible)
             form.btn_close_spotsizepanel.PerformClick()
@@ -152,7 +152,7 @@ Public Class MeasuringTests
     <Fact>
     Public Sub DeviceList_ChoosingADeviceShowsItsValues()
         Using dev As New Device("prireto2.txt", "/dev/ttyUSB69")
-            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
+            Dim form As frmPrireto = Connect(dev, Function(f) f.txt_srno.Text)
             Assert.True(WaitFor(Function() Not form.BW.IsBusy))
             form.btn_disconnect.PerformClick()
             form.cmbAddress.SelectedIndex = 1
@@ -176,7 +176,7 @@ Public Class MeasuringTests
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "prireto-offline-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         Using dev As New Device("prireto.txt", "/dev/ttyUSB69")
-            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
+            Dim form As frmPrireto = Connect(dev, Function(f) f.txt_srno.Text)
             Dim log As String = RecordLog(form, folder)
             Using AnswerFileDialog(form.OpenFileDialog1, log)
                 form.OpenToolStripMenuItem.PerformClick()
@@ -201,7 +201,7 @@ Public Class MeasuringTests
         Dim startFolder As String = Environment.CurrentDirectory
         Environment.CurrentDirectory = folder
         Using dev As New Device("prireto.txt", "/dev/ttyUSB61")
-            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srno.Text)
+            Dim form As frmPrireto = Connect(dev, Function(f) f.txt_srno.Text)
             Dim log As String() = IO.File.ReadAllLines(RecordLog(form, folder))
             form.ExcelWorksheetToolStripMenuItem.PerformClick()
             Assert.True(WaitFor(Function() Not form.BW_ExportExcel.IsBusy))

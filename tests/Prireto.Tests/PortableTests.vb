@@ -8,7 +8,7 @@ Public Class PortableTests
     <Fact>
     Public Sub PGM_Connect_ShowsPanelWithInternalTemperatureAndLists()
         Using dev As New Device("pgm.txt", "/dev/ttyUSB71")
-            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srnoPGM.Text)
+            Dim form As frmPrireto = Connect(dev, Function(f) f.txt_srnoPGM.Text)
             Assert.True(WaitFor(Function() form.txt_inttempPGM.Text = "35"))
             Assert.True(form.GroupBoxPGM.Visible)
             Assert.Equal("AST P-GM", form.txt_modelnoPGM.Text)
@@ -24,7 +24,7 @@ Public Class PortableTests
     <Fact>
     Public Sub PGM_EmissivityAndUnit_WrittenAndShownBack()
         Using dev As New Device("pgm.txt", "/dev/ttyUSB72")
-            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srnoPGM.Text)
+            Dim form As frmPrireto = Connect(dev, Function(f) f.txt_srnoPGM.Text)
             form.txt_emissPGM.Value = 0.9D
             Raise(form.txt_emissPGM, "OnLostFocus")
             Assert.True(WaitFor(Function() Not form.Flag_Write_Emissivity))
@@ -41,7 +41,7 @@ Public Class PortableTests
     <Fact>
     Public Sub P450_Connect_ShowsPanelWithParameters()
         Using dev As New Device("p450.txt", "/dev/ttyUSB73")
-            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srnoP450.Text)
+            Dim form As frmPrireto = Connect(dev, Function(f) f.txt_srnoP450.Text)
             Assert.True(WaitFor(Function() form.txt_inttempP450.Text = "35"))
             Assert.True(form.GroupBoxPortable.Visible)
             Assert.Equal("AST P450", form.txt_modelnoP450.Text)
@@ -58,7 +58,7 @@ Public Class PortableTests
     <Fact>
     Public Sub P450_EmissivityTCLAndUnit_WrittenAndShownBack()
         Using dev As New Device("p450.txt", "/dev/ttyUSB74")
-            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srnoP450.Text)
+            Dim form As frmPrireto = Connect(dev, Function(f) f.txt_srnoP450.Text)
             form.txt_emissP450.Value = 0.9D
             Raise(form.txt_emissP450, "OnLostFocus")
             Assert.True(WaitFor(Function() Not form.Flag_Write_Emissivity))
@@ -80,7 +80,7 @@ Public Class PortableTests
     Public Sub P450_EventsMemory_ShowSaveLoadClearClose()
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "events" & Guid.NewGuid().ToString("N") & ".txt")
         Using dev As New Device("p450.txt", "/dev/ttyUSB75"), boxes As New Dialogs()
-            Dim form As notnotTest = Connect(dev, Function(f) f.txt_srnoP450.Text)
+            Dim form As frmPrireto = Connect(dev, Function(f) f.txt_srnoP450.Text)
             form.rdShowEvents.PerformClick()
             Assert.Equal("3", form.lblEventsP450.Text)
 

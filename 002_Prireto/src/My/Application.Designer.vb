@@ -12,11 +12,11 @@ Namespace My
         End Sub
 
         ''' <summary>
-        ''' The program starts at its main form, notnotTest.
+        ''' The program starts at its main form, frmPrireto.
         ''' </summary>
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.Prireto.notnotTest
+            Me.MainForm = Global.Prireto.frmPrireto
         End Sub
     End Class
 

@@ -3,12 +3,12 @@ Imports System.IO.Ports
 Imports System.ComponentModel
 Imports ZedGraph
 
-Partial Public Class notnotTest
+Partial Public Class frmPrireto
     Inherits System.Windows.Forms.Form
 
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponentPart4()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(notnotTest))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmPrireto))
         Label1.Name = "Label1"
         Label1.Size = New System.Drawing.Size(131, 14)
         Label1.TabIndex = 95

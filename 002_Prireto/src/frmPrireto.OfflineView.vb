@@ -8,7 +8,7 @@ Imports System.Data.OleDb
 Imports System.ComponentModel
 Imports System.Threading
 Imports ZedGraph
-Partial Public Class notnotTest
+Partial Public Class frmPrireto
     Inherits System.Windows.Forms.Form
 #Region "Zedgraph Recorded data View Offline"
 

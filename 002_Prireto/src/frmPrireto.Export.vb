@@ -1,6 +1,6 @@
 Imports System.IO.Ports
 Imports System.Runtime.InteropServices.Marshal
-Partial Public Class notnotTest
+Partial Public Class frmPrireto
     Inherits System.Windows.Forms.Form
 
     '----------------------------------------------------'

@@ -1,4 +1,4 @@
-Partial Public Class notnotTest
+Partial Public Class frmPrireto
     Inherits System.Windows.Forms.Form
 
 #Region "Segment read and write"

@@ -11,7 +11,7 @@ Imports Microsoft.Office.Interop.Excel
 Imports Microsoft.Office.Interop
 #End Region
 
-Partial Public Class notnotTest
+Partial Public Class frmPrireto
     Inherits System.Windows.Forms.Form
 
     Private Sub Save_Pyrometer_Temperature_Records_in_Log_File()

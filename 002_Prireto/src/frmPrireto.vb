@@ -2,7 +2,7 @@ Imports ZedGraph
 Imports System.IO
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Public Class notnotTest
+Partial Public Class frmPrireto
     Inherits System.Windows.Forms.Form
 
     ''' <summary>

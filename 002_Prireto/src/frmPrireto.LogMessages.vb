@@ -1,6 +1,6 @@
 Imports System
 
-Partial Public Class notnotTest
+Partial Public Class frmPrireto
     Inherits Form
 
     Delegate Sub TextMsg(ByVal text As String)

@@ -1,4 +1,4 @@
-Partial Class notnotTest
+Partial Class frmPrireto
     Inherits System.Windows.Forms.Form
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -7,7 +7,7 @@ Partial Class notnotTest
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(notnotTest))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmPrireto))
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.GroupBoxPGM = New System.Windows.Forms.GroupBox
         Me.XpPanelGroupPGM = New UIComponents.XPPanelGroup

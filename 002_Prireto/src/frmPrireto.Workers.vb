@@ -1,4 +1,4 @@
-Partial Public Class notnotTest
+Partial Public Class frmPrireto
     Inherits System.Windows.Forms.Form
 
     ' The time of the next reading that recording logs.
@@ -11,7 +11,7 @@ Partial Public Class notnotTest
     ''' Start: fills the code lists, addresses, response-time and tCL lists, lists the COM ports and
     ''' restores the saved one, sets up the live and offline graphs and shows the model's panel.
     ''' </summary>
-    Private Sub notnotTest_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmPrireto_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Fill_PortExceptions()
         Fill_Pyrometer_ErrorCodes_and_StatusCodes()
         Fill_DeviceAddress()

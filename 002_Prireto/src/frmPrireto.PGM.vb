@@ -1,7 +1,7 @@
 Imports System.IO.Ports
 Imports System.Threading
 
-Partial Public Class notnotTest
+Partial Public Class frmPrireto
     Inherits System.Windows.Forms.Form
 
 

@@ -19,7 +19,7 @@ Imports System.Drawing.Drawing2D
 
 #End Region
 
-Partial Public Class notnotTest
+Partial Public Class frmPrireto
     Inherits System.Windows.Forms.Form
 
 #Region "NEW Functions"

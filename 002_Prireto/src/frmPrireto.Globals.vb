@@ -10,7 +10,7 @@ Imports Microsoft.Office.Interop
 Imports System.Drawing
 Imports System.Drawing.Printing
 
-Partial Public Class notnotTest
+Partial Public Class frmPrireto
     Inherits System.Windows.Forms.Form
 
 #Region " Global "

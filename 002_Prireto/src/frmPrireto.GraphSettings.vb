@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports ZedGraph
 
 
-Partial Public Class notnotTest
+Partial Public Class frmPrireto
     Inherits System.Windows.Forms.Form
 
     'Grid Color-Dimension

@@ -5,7 +5,7 @@ Imports System
 Imports System.Drawing.Printing
 Imports Microsoft.Office.Interop
 
-Partial Public Class notnotTest
+Partial Public Class frmPrireto
 	Inherits System.Windows.Forms.Form
 
 	Private Sub txt_PAvgNo_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_PAvgNo.Validated

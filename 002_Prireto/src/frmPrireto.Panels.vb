@@ -1,6 +1,6 @@
 Imports System.Threading
 Imports ZedGraph
-Partial Public Class notnotTest
+Partial Public Class frmPrireto
     Inherits System.Windows.Forms.Form
 
     Private Sub txtMax_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMax.Validated

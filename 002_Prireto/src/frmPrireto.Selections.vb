@@ -2,7 +2,7 @@ Imports System.IO.Ports
 Imports ZedGraph
 Imports System.IO
 
-Partial Public Class notnotTest
+Partial Public Class frmPrireto
     Inherits System.Windows.Forms.Form
 
     Private Sub Create_Counter_File_WithExtraInformation()

@@ -1,4 +1,4 @@
-Partial Class notnotTest
+Partial Class frmPrireto
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents rdLoadEvents As System.Windows.Forms.RadioButton
