@@ -39,9 +39,9 @@ Partial Module ModMT500Protocol
         ' yields one character or none, and at &H1000 or more it drops the leading digit.
         strchksum = Mid$(Hex$(totstrvalue + 3), 2, 2)
         ' Frame layout: STX (2), payload, ETX (3), checksum characters.
-        strcmd = Chr(CByte(2)) + strData + Chr(CByte(3)) + strchksum
+        strcmd = Chr(2) + strData + Chr(3) + strchksum
         ' A NUL byte ends every frame after the checksum.
-        strcmd = strcmd + Chr(CByte(0))
+        strcmd = strcmd + Chr(0)
         strPart1 = ""
         ErrorCode = 0
 
@@ -117,8 +117,8 @@ Partial Module ModMT500Protocol
         ii = HexString(strData)
 
         strchksum = Mid$(Hex$(totstrvalue + 3), 2, 2)
-        strcmd = Chr(CByte(2)) + strData + Chr(CByte(3)) + strchksum
-        strcmd = strcmd + Chr(CByte(0))
+        strcmd = Chr(2) + strData + Chr(3) + strchksum
+        strcmd = strcmd + Chr(0)
 
         ErrorCode = 0
         strPart1 = ""
@@ -178,8 +178,8 @@ Partial Module ModMT500Protocol
         ii = HexString(strData)
 
         strchksum = Mid$(Hex$(totstrvalue + 3), 2, 2)
-        strcmd = Chr(CByte(2)) + strData + Chr(CByte(3)) + strchksum
-        strcmd = strcmd + Chr(CByte(0))
+        strcmd = Chr(2) + strData + Chr(3) + strchksum
+        strcmd = strcmd + Chr(0)
         strPart1 = ""
         ErrorCode = 0
         Try
@@ -239,8 +239,8 @@ Partial Module ModMT500Protocol
         ii = HexString(strData)
 
         strchksum = Mid$(Hex$(totstrvalue + 3), 2, 2)
-        strcmd = Chr(CByte(2)) + strData + Chr(CByte(3)) + strchksum
-        strcmd = strcmd + Chr(CByte(0))
+        strcmd = Chr(2) + strData + Chr(3) + strchksum
+        strcmd = strcmd + Chr(0)
         strPart1 = ""
 
         ErrorCode = 0
@@ -298,8 +298,8 @@ Partial Module ModMT500Protocol
         ii = HexString(strData)
 
         strchksum = Mid$(Hex$(totstrvalue + 3), 2, 2)
-        strcmd = Chr(CByte(2)) + strData + Chr(CByte(3)) + strchksum
-        strcmd = strcmd + Chr(CByte(0))
+        strcmd = Chr(2) + strData + Chr(3) + strchksum
+        strcmd = strcmd + Chr(0)
         strPart1 = ""
 
         ErrorCode = 0
@@ -369,8 +369,8 @@ Partial Module ModMT500Protocol
         ' Same checksum derivation as segment 6; the longer command code raises the sum, so the
         ' three-hex-digit range matters more here.
         strchksum = Mid$(Hex$(totstrvalue + 3), 2, 2)
-        strcmd = Chr(CByte(2)) + strData + Chr(CByte(3)) + strchksum
-        strcmd = strcmd + Chr(CByte(0))
+        strcmd = Chr(2) + strData + Chr(3) + strchksum
+        strcmd = strcmd + Chr(0)
         strPart1 = ""
 
         ErrorCode = 0
@@ -432,8 +432,8 @@ Partial Module ModMT500Protocol
         strchksum = Mid$(Hex$(totstrvalue + 3), 2, 2)
 
         Dim strcmd As String
-        strcmd = Chr(CByte(2)) + strData + Chr(CByte(3)) + strchksum
-        strcmd = strcmd + Chr(CByte(0))
+        strcmd = Chr(2) + strData + Chr(3) + strchksum
+        strcmd = strcmd + Chr(0)
 
         Dim strPart1 As String
         strPart1 = ""
@@ -494,8 +494,8 @@ Partial Module ModMT500Protocol
         ii = HexString(strData)
 
         strchksum = Mid$(Hex$(totstrvalue + 3), 2, 2)
-        strcmd = Chr(CByte(2)) + strData + Chr(CByte(3)) + strchksum
-        strcmd = strcmd + Chr(CByte(0))
+        strcmd = Chr(2) + strData + Chr(3) + strchksum
+        strcmd = strcmd + Chr(0)
         strPart1 = ""
       
         ErrorCode = 0
@@ -556,8 +556,8 @@ Partial Module ModMT500Protocol
         ii = HexString(strData)
 
         strchksum = Mid$(Hex$(totstrvalue + 3), 2, 2)
-        strcmd = Chr(CByte(2)) + strData + Chr(CByte(3)) + strchksum
-        strcmd = strcmd + Chr(CByte(0))
+        strcmd = Chr(2) + strData + Chr(3) + strchksum
+        strcmd = strcmd + Chr(0)
         strPart1 = ""
         ErrorCode = 0
         Try
@@ -615,8 +615,8 @@ Partial Module ModMT500Protocol
         ii = HexString(strData)
 
         strchksum = Mid$(Hex$(totstrvalue + 3), 2, 2)
-        strcmd = Chr(CByte(2)) + strData + Chr(CByte(3)) + strchksum
-        strcmd = strcmd + Chr(CByte(0))
+        strcmd = Chr(2) + strData + Chr(3) + strchksum
+        strcmd = strcmd + Chr(0)
         strPart1 = ""
         ErrorCode = 0
         Try

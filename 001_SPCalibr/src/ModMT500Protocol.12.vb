@@ -18,7 +18,7 @@ Partial Module ModMT500Protocol
         ' Keeps the second and third hex digits of the sum: a total of 0x5A3 gives "A3".
         strchksum = Mid(Hex(totstrvalue + 3), 2, 2)
         ' The frame is STX, data, ETX, two checksum characters, then a NUL.
-        strcmd = Chr(Convert.ToInt32(&H2)) & strData & Chr(Convert.ToInt32(&H3)) & strchksum & Chr(Convert.ToInt32(&H0))
+        strcmd = Chr(&H2) & strData & Chr(&H3) & strchksum & Chr(&H0)
         strPart1 = ""
 
         ErrorCode = 0
@@ -32,10 +32,10 @@ Partial Module ModMT500Protocol
             ' Both branches wait 2 s, and ReadLine still blocks until a newline arrives or the
             ' port's ReadTimeout runs out.
             If Model = "Others" Then
-                Threading.Thread.Sleep(Convert.ToInt32(2000))
+                Threading.Thread.Sleep(2000)
                 strPart1 = port.ReadLine
             Else
-                System.Threading.Thread.Sleep(Convert.ToInt32(2000))
+                System.Threading.Thread.Sleep(2000)
                 strPart1 = port.ReadLine
             End If
             If CheckAcknowledgement(strPart1) Then
@@ -70,7 +70,7 @@ Partial Module ModMT500Protocol
         strData = strAdd & "WD0A0802" & strA8 & strA9
         ii = HexString(strData)
         strchksum = Mid(Hex(totstrvalue + 3), 2, 2)
-        strcmd = Chr(Convert.ToInt32(&H2)) & strData & Chr(Convert.ToInt32(&H3)) & strchksum & Chr(Convert.ToInt32(&H0))
+        strcmd = Chr(&H2) & strData & Chr(&H3) & strchksum & Chr(&H0)
         strPart1 = ""
         ErrorCode = 0
         Try
@@ -78,10 +78,10 @@ Partial Module ModMT500Protocol
             port.DiscardOutBuffer()
             port.Write(strcmd.ToCharArray, 0, strcmd.Length)
             If Model = "Others" Then
-                Threading.Thread.Sleep(Convert.ToInt32(2000))
+                Threading.Thread.Sleep(2000)
                 strPart1 = port.ReadLine
             Else
-                System.Threading.Thread.Sleep(Convert.ToInt32(2000))
+                System.Threading.Thread.Sleep(2000)
                 strPart1 = port.ReadLine
             End If
             If CheckAcknowledgement(strPart1) Then
@@ -115,7 +115,7 @@ Partial Module ModMT500Protocol
         strData = strAdd & "WD0B0001" & strData
         ii = HexString(strData)
         strchksum = Mid(Hex(totstrvalue + 3), 2, 2)
-        strcmd = Chr(Convert.ToInt32(&H2)) & strData & Chr(Convert.ToInt32(&H3)) & strchksum & Chr(Convert.ToInt32(&H0))
+        strcmd = Chr(&H2) & strData & Chr(&H3) & strchksum & Chr(&H0)
         strPart1 = ""
         ErrorCode = 0
         Try
@@ -124,10 +124,10 @@ Partial Module ModMT500Protocol
             ComPort.Write(strcmd.ToCharArray, 0, strcmd.Length)
             ' Waits 1 s for Model "Others" and 8 s otherwise before reading.
             If Model = "Others" Then
-                Threading.Thread.Sleep(Convert.ToInt32(1000))
+                Threading.Thread.Sleep(1000)
                 strPart1 = ComPort.ReadLine
             Else
-                System.Threading.Thread.Sleep(Convert.ToInt32(8000))
+                System.Threading.Thread.Sleep(8000)
                 strPart1 = ComPort.ReadLine
             End If
             If CheckAcknowledgement(strPart1) Then
@@ -156,7 +156,7 @@ Partial Module ModMT500Protocol
         strData = strAdd & "WD0B0101" & strData
         ii = HexString(strData)
         strchksum = Mid(Hex(totstrvalue + 3), 2, 2)
-        strcmd = Chr(Convert.ToInt32(&H2)) & strData & Chr(Convert.ToInt32(&H3)) & strchksum & Chr(Convert.ToInt32(&H0))
+        strcmd = Chr(&H2) & strData & Chr(&H3) & strchksum & Chr(&H0)
         strPart1 = ""
         ErrorCode = 0
         Try
@@ -164,10 +164,10 @@ Partial Module ModMT500Protocol
             ComPort.DiscardOutBuffer()
             ComPort.Write(strcmd.ToCharArray, 0, strcmd.Length)
             If Model = "Others" Then
-                Threading.Thread.Sleep(Convert.ToInt32(1000))
+                Threading.Thread.Sleep(1000)
                 strPart1 = ComPort.ReadLine
             Else
-                System.Threading.Thread.Sleep(Convert.ToInt32(8000))
+                System.Threading.Thread.Sleep(8000)
                 strPart1 = ComPort.ReadLine
             End If
             If CheckAcknowledgement(strPart1) Then
@@ -202,7 +202,7 @@ Partial Module ModMT500Protocol
         strData = strAdd & "WD0E0001" & ModelNo
         ii = HexString(strData)
         strchksum = Mid(Hex(totstrvalue + 3), 2, 2)
-        strcmd = Chr(Convert.ToInt32(&H2)) & strData & Chr(Convert.ToInt32(&H3)) & strchksum & Chr(Convert.ToInt32(&H0))
+        strcmd = Chr(&H2) & strData & Chr(&H3) & strchksum & Chr(&H0)
         ReadStatus = ""
         ErrorCode = 0
         Try
@@ -212,10 +212,10 @@ Partial Module ModMT500Protocol
 
             If Model = "Others" Then
                 ' Model "Others" waits 20 ms, every other Model 500 ms.
-                Threading.Thread.Sleep(Convert.ToInt32(20))
+                Threading.Thread.Sleep(20)
                 ReadStatus = ComPort.ReadLine
             Else
-                System.Threading.Thread.Sleep(Convert.ToInt32(500))
+                System.Threading.Thread.Sleep(500)
                 ReadStatus = ComPort.ReadLine
             End If
             If CheckAcknowledgement(ReadStatus) Then
@@ -264,14 +264,14 @@ Partial Module ModMT500Protocol
         strData = strAdd & "WD0F0001" & strItem1
         ii = HexString(strData)
         strchksum = Mid(Hex(totstrvalue + 3), 2, 2)
-        strcmd = Chr(Convert.ToInt32(&H2)) & strData & Chr(Convert.ToInt32(&H3)) & strchksum & Chr(Convert.ToInt32(&H0))
+        strcmd = Chr(&H2) & strData & Chr(&H3) & strchksum & Chr(&H0)
         Try
             ComPort.DiscardInBuffer()
             ComPort.DiscardOutBuffer()
             ComPort.Write(strcmd.ToCharArray, 0, strcmd.Length)
             If Model = "Others" Then
             Else
-                System.Threading.Thread.Sleep(Convert.ToInt32(500))
+                System.Threading.Thread.Sleep(500)
             End If
             strPart1 = ""
             ErrorCode = 0
@@ -322,15 +322,15 @@ Partial Module ModMT500Protocol
 
         ii = HexString(strData)
         strchksum = Mid(Hex(totstrvalue + 3), 2, 2)
-        strcmd = Chr(Convert.ToInt32(&H2)) & strData & Chr(Convert.ToInt32(&H3)) & strchksum & Chr(Convert.ToInt32(&H0))
+        strcmd = Chr(&H2) & strData & Chr(&H3) & strchksum & Chr(&H0)
         Try
             ComPort.DiscardInBuffer()
             ComPort.DiscardOutBuffer()
             ComPort.Write(strcmd.ToCharArray, 0, strcmd.Length)
             If Model = "Others" Then
-                Threading.Thread.Sleep(Convert.ToInt32(20))
+                Threading.Thread.Sleep(20)
             Else
-                System.Threading.Thread.Sleep(Convert.ToInt32(4000))
+                System.Threading.Thread.Sleep(4000)
             End If
             ' The acknowledgement checked is the single reply line read from ComPort below.
             strPart1 = ""
@@ -384,13 +384,13 @@ Partial Module ModMT500Protocol
 
         ii = HexString(strData)
         strchksum = Mid(Hex(totstrvalue + 3), 2, 2)
-        strcmd = Chr(Convert.ToInt32(&H2)) & strData & Chr(Convert.ToInt32(&H3)) & strchksum & Chr(Convert.ToInt32(&H0))
+        strcmd = Chr(&H2) & strData & Chr(&H3) & strchksum & Chr(&H0)
         Try
             ComPort.DiscardInBuffer()
             ComPort.DiscardOutBuffer()
             ComPort.Write(strcmd.ToCharArray, 0, strcmd.Length)
             ' A fixed 500 ms wait applies for every Model.
-            System.Threading.Thread.Sleep(Convert.ToInt32(500))
+            System.Threading.Thread.Sleep(500)
             strPart1 = ""
             ErrorCode = 0
             strPart1 = ComPort.ReadLine
