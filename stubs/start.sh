@@ -8,8 +8,8 @@
 #   DATAFILE: a file in stubs/PyroSim/data (default single.txt, prireto.txt for prireto) or a path.
 cd "$(dirname "$0")/.." || exit 1
 case "$1" in
-  spcalibr|address) project=001_SPCalibr/src/SPCalibr.vbproj; exe=001_SPCalibr/src/bin/Debug/net48/SPCalibr.exe; data=single.txt ;;
-  prireto) project=002_Prireto/src/Prireto.vbproj; exe=002_Prireto/src/bin/Debug/net48/Prireto.exe; data=prireto.txt ;;
+  spcalibr|address) project=SPCalibr/SPCalibr.vbproj; exe=SPCalibr/bin/Debug/net48/SPCalibr.exe; data=single.txt ;;
+  prireto) project=Prireto/Prireto.vbproj; exe=Prireto/bin/Debug/net48/Prireto.exe; data=prireto.txt ;;
   *) echo "usage: $0 spcalibr|address|prireto [DATAFILE]" >&2; exit 2 ;;
 esac
 data=${2:-$data}
