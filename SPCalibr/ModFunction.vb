@@ -286,7 +286,7 @@ Module ModFunction
         deci = Mid(dblValue, intPos + 1, Len(dblValue) - intPos)
 
         If intPos = 0 Then
-            val = val + ".0000"
+            val = deci + ".0000"
         ElseIf Len(deci) = 1 Then
             deci = deci + "000"
             val = val + "." + deci
@@ -296,8 +296,6 @@ Module ModFunction
         ElseIf Len(deci) = "3" Then
             deci = deci + "0"
             val = val + "." + deci
-        ElseIf intPos = 0 Then
-            val = deci + ".0000"
         End If
 
         digits = val
