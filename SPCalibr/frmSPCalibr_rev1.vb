@@ -299,8 +299,10 @@ Public Class frmSPCalibr_rev1
                     txt_hex1.Text = SPC_1
                     ' Assigning Value raises txtEmissivity1_ValueChanged, which writes the value
                     ' straight back to the device because PyroAdd1 is set and the port is open.
-                    ' The value must also lie inside the control's current Minimum and Maximum, or
-                    ' the assignment throws.
+                    ' The value must also lie inside the control's Minimum and Maximum, or the
+                    ' assignment throws, so a two-color minimum left from an earlier device is
+                    ' lowered first; lowering it moves no value.
+                    txtEmissivity1.Minimum = 0
                     txtEmissivity1.Value = Emiss_Dev1
                     ' Applying the single-color limits after the assignment can clamp Value into
                     ' 0.01..1, which raises another write.
@@ -317,6 +319,7 @@ Public Class frmSPCalibr_rev1
                         Rdbtt_TwoClr.Enabled = True
                         txt_Original_Emiss.Text = Emiss_Dev1
                         txt_hex.Text = SPC_1
+                        txtEmissivity1.Minimum = 0
                         txtEmissivity1.Value = Emiss_Dev1
                         SingleColor_EmissivitySettings()
                     ElseIf ColourFlag_Dev1 = 1 Then
@@ -324,8 +327,10 @@ Public Class frmSPCalibr_rev1
                         Rdbtt_SingleClr.Enabled = True
                         txt_Original_Emiss.Text = EmissSlope_Dev1
                         txt_hex.Text = SPC_2
-                        ' The slope must fit whatever limits are in force at this moment. The
-                        ' two-color limits of 0.75..1.25 are applied only after it.
+                        ' The slope must fit the limits in force, so a single-color maximum left
+                        ' from an earlier device is raised first; raising it moves no value. The
+                        ' two-color limits of 0.75..1.25 are applied after it.
+                        txtEmissivity1.Maximum = 1.25D
                         txtEmissivity1.Value = EmissSlope_Dev1
                         TwoColor_EmissivitySettings()
                     End If

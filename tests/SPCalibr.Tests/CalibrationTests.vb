@@ -79,9 +79,16 @@ Public Class CalibrationTests
     End Sub
 
     ' A two-colour device switched to two colour: the ratio and the second calibration value are written.
+    ' Connected after a single-colour device and before it again, each shows its own value: a ratio
+    ' above 1 after the single-colour limits, an emissivity below 0.75 after the two-colour ones.
     <Fact>
     Public Sub TwoColourWritesRatioAndSecondCalibrationValue()
-        Using boxes As New Dialogs, device As New Device("two.txt"), form = Connect(device, "Others")
+        Using boxes As New Dialogs, device As New Device("two.txt"), first As New Device("single.txt", "/dev/ttyUSB52"), form = Connect(first, "Others")
+            form.txtEmissivity1.Value = 0.5D
+            form.btt_X_SPC.PerformClick()
+            form.cmbComPorts.SelectedItem = device.PortName
+            form.btnConnect.PerformClick()
+            Assert.Equal(1.02D, form.txtEmissivity1.Value)
             Assert.True(form.Rdbtt_TwoClr.Checked)
             form.Rdbtt_SingleClr.PerformClick()
             Assert.True(Sent(device, "01WD0204010000"))
@@ -91,6 +98,10 @@ Public Class CalibrationTests
             Assert.True(Sent(device, "01WD040101041A"))
             form.btt_DN2.PerformClick()
             Assert.True(Sent(device, "01WD1C010103F0"))
+            form.btt_X_SPC.PerformClick()
+            form.cmbComPorts.SelectedItem = first.PortName
+            form.btnConnect.PerformClick()
+            Assert.Equal(0.5D, form.txtEmissivity1.Value)
             form.btt_X_SPC.PerformClick()
         End Using
     End Sub
