@@ -237,7 +237,7 @@ Partial Public Class frmPrireto
         ' set and the port opened.
         If PortExpCd = Nothing And sp.IsOpen Then
 
-            If BW.IsBusy Then : startflag = False : BW1_CloseFormOnComplete = True : System.Threading.Thread.Sleep(100) : BW.RunWorkerAsync()
+            If BW.IsBusy Then : startflag = False : BW1_CloseFormOnComplete = True : Do While BW.IsBusy : Application.DoEvents() : System.Threading.Thread.Sleep(100) : Loop : BW.RunWorkerAsync()
             Else : startflag = True : BW.RunWorkerAsync()
             End If
 
@@ -286,9 +286,11 @@ Partial Public Class frmPrireto
             sp.DtrEnable = True
             sp.RtsEnable = True
         Catch ex As IO.IOException
-            ' IOException records code 1 and calls OpenComPort again.
+            ' IOException records code 1 and calls OpenComPort again, once: an IOException in
+            ' that call leaves code 1.
             Debug.Print("1627")
             _StatusbarText.Text = PortExpCd_1
+            If PortExpCd = 1 Then Exit Sub
             PortExpCd = 1
             OpenComPort()
         Catch ex As InvalidOperationException
