@@ -20,10 +20,19 @@ Public Class MeasuringTests
         End Using
     End Sub
 
+    ' Connect pressed again while the connect worker still reads the device waits for it.
     <Fact>
     Public Sub Connect_ShowsDeviceAndRecordsModel()
         Using dev As New Device("prireto.txt", "/dev/ttyUSB62")
-            Dim form As frmPrireto = Connect(dev, Function(f) f.txt_srno.Text)
+            Dim form As New frmPrireto()
+            form.Show()
+            form.cmbComPort.SelectedItem = dev.PortName
+            form.btn_Connect.PerformClick()
+            Dim connected As ArrayList = GetType(frmPrireto).GetField("ConnectedAddArrayList", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form)
+            Assert.True(Threading.SpinWait.SpinUntil(Function() connected.Count = 1, 15000))
+            form.btn_disconnect.PerformClick()
+            form.btn_Connect.PerformClick()
+            Assert.True(WaitFor(Function() form.txt_srno.Text <> "" AndAlso Not form.BW.IsBusy))
             Assert.Equal("445566", form.txt_srno.Text)
             Assert.Equal("12.03", form.txt_swver.Text)
             Assert.Equal("SIM FIX", modelName)
