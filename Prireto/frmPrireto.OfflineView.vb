@@ -54,6 +54,8 @@ Partial Public Class frmPrireto
             TotalDevices = myDate9(1)
         Catch ex As Exception
             MessageBox.Show("File is being used by data logging process, Close the SW and Try Again")
+            If srFileReader IsNot Nothing Then srFileReader.Close()
+            Exit Sub
         End Try
 
         Do While Not sInputLine Is Nothing
@@ -307,7 +309,7 @@ Partial Public Class frmPrireto
         If min > 0 Then
             min = min - 100 ' Adds some space below
         Else
-            min = min + 100
+            min = min - 100
         End If
         OfflinePanePortable.YAxis.Scale.Min = min
         Dim max As Double
@@ -315,7 +317,7 @@ Partial Public Class frmPrireto
         If max > 0 Then
             max = max + 50 ' Adds some space above
         Else
-            max = max - 50
+            max = max + 50
         End If
         OfflinePanePortable.YAxis.Scale.Max = max
 
@@ -353,7 +355,7 @@ Partial Public Class frmPrireto
         If min > 0 Then
             min = min - 100 ' Adds some space below
         Else
-            min = min + 100
+            min = min - 100
         End If
         OfflinePane.YAxis.Scale.Min = min
         Dim max As Double
@@ -361,7 +363,7 @@ Partial Public Class frmPrireto
         If max > 0 Then
             max = max + 50 ' Adds some space above
         Else
-            max = max - 50
+            max = max + 50
         End If
         OfflinePane.YAxis.Scale.Max = max
 

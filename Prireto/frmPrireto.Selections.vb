@@ -161,14 +161,14 @@ Partial Public Class frmPrireto
         If MinAmb > 0 Then
             MinAmb = MinAmb - 100
         Else
-            MinAmb = MinAmb + 100
+            MinAmb = MinAmb - 100
         End If
         myPane.YAxis.Scale.Min = MinAmb
         MaxAmb = GetMax(TA_Max_Array)
         If MaxAmb > 0 Then
             MaxAmb = MaxAmb + 50
         Else
-            MaxAmb = MaxAmb - 50
+            MaxAmb = MaxAmb + 50
         End If
         myPane.YAxis.Scale.Max = MaxAmb
         ' AxisChange recomputes the scale from the new limits before Invalidate repaints the

@@ -198,6 +198,16 @@ Public Class MeasuringTests
             Assert.True(form.TabControl1.Visible)
             form.btn_close_recordview.PerformClick()
             Assert.False(form.TabControl1.Visible)
+            ' Readings below zero: the scale widens below the lowest and above the highest.
+            Dim cold As String = IO.Path.Combine(folder, "cold.txt"), C As String = ChrW(176) & "C"
+            IO.File.WriteAllLines(cold, {"No. of Device" & vbTab & "1", "Serial number" & vbTab & "Basic Range", "445566" & vbTab & "-50" & C & "...100" & C,
+                "Date" & vbTab & "Time" & vbTab & "Hot Temperature " & vbTab & " Emissivity", "17.12.2026" & vbTab & "10:00:00" & vbTab & "-60" & C & vbTab & "X", "17.12.2026" & vbTab & "10:00:01" & vbTab & "-50" & C & vbTab & "X"})
+            Using AnswerFileDialog(form.OpenFileDialog1, cold)
+                form.OpenToolStripMenuItem.PerformClick()
+            End Using
+            Assert.True(WaitFor(Function() Not form.BW_Graph.IsBusy))
+            Assert.Equal(-160, form.zg_recordview.GraphPane.YAxis.Scale.Min)
+            Assert.Equal(0, form.zg_recordview.GraphPane.YAxis.Scale.Max)
             Close(form)
         End Using
         IO.Directory.Delete(folder, True)
