@@ -9,6 +9,7 @@ Partial Public Class allInPrireToNew
     Inherits System.Windows.Forms.Form
 
     Private Sub ExcelWorkSheetFunction_Using_ObjectPastingMethod()
+        Dim oXL
         Try
             ' Each table goes to an existing worksheet by index X and no sheets are added, so the
             ' table count is capped here.
@@ -16,7 +17,6 @@ Partial Public Class allInPrireToNew
                 MsgBox("There Are More than 3 data table. Data can not be exported.", MsgBoxStyle.Information)
                 Exit Sub
             End If
-            Dim oXL
             Dim sFileName
 
             Dim oWB
@@ -110,24 +110,24 @@ Partial Public Class allInPrireToNew
 
                 'for date formatting
 
-                sRet = oSheet.range("a2", "a" & dtTemp.Rows.Count)
+                sRet = oSheet.range("a2", "a" & (dtTemp.Rows.Count + 1))
 
                 sRet.NumberFormat = "dd/MM/yyyy"
 
                 sRet = Nothing
 
-                sRet = oSheet.range("b2", "b" & dtTemp.Rows.Count)
+                sRet = oSheet.range("b2", "b" & (dtTemp.Rows.Count + 1))
 
                 sRet.NumberFormat = "hh:mm:ss am/pm"
 
                 sRet = Nothing
-                sRet = oSheet.range("e2", "e" & dtTemp.Rows.Count)
+                sRet = oSheet.range("e2", "e" & (dtTemp.Rows.Count + 1))
 
                 sRet.NumberFormat = "hh:mm:ss am/pm"
 
                 sRet = Nothing
                 'THIS SECTION IS FOR FOrMATING ROws
-                sRet = oSheet.range("A2", sEndCol & dtTemp.Rows.Count)
+                sRet = oSheet.range("A2", sEndCol & (dtTemp.Rows.Count + 1))
 
                 sRet.Font.Name = "Microsoft Sans Serif"
 
@@ -173,8 +173,10 @@ Partial Public Class allInPrireToNew
 
             releaseObject(oXL)
 
+            ' On cancel nothing was saved, so there is nothing to report or open.
+            If CStr(sFileName) = "False" Then Exit Sub
             Dim ss As String
-            ss = ApplicationPath & sFileName
+            ss = sFileName
 
             MsgMode = 0
             str = "Exported Successfully."
@@ -187,7 +189,11 @@ Partial Public Class allInPrireToNew
 
 
         Catch ex As Exception
-
+            ' A failure is shown in the status line, and Excel, if it is still running, quits.
+            MsgMode = 0
+            str = ex.Message
+            Me.Invoke(obj_statusMsg, str)
+            If oXL IsNot Nothing Then oXL.Quit()
         End Try
 
     End Sub

@@ -135,7 +135,11 @@ Partial Public Class frmPrireto
 
 
         Catch ex As Exception
-
+            ' A failure is shown in the status line, and Excel, if it is still running, quits.
+            MsgMode = 0
+            str = ex.Message
+            Me.Invoke(obj_statusMsg, str)
+            If Excel IsNot Nothing Then Excel.Quit()
 
         End Try
     End Sub
